@@ -37,12 +37,13 @@ Public Module Auxiliar
 
     ''' <summary>
     ''' Opens the program's main window (the default instance, as My.Application does) and answers the
-    ''' dialogs of its start with the given answers; returns it loaded.
+    ''' dialogs of its start with d, which is then stopped (its Mensagens stay); returns it loaded.
     ''' </summary>
     Public Function AbrirPrograma(d As Dialogos) As eRecibo.frmMainCad
         Dim frm = eRecibo.My.MyProject.Forms.frmMainCad
         frm.Show()
         d.Esperar()
+        d.Dispose()
         Return frm
     End Function
 
