@@ -161,11 +161,9 @@ Partial Public Class frmMainCad
         caminhoDoBackup = Application.StartupPath & "\Backup"
         caminhoDoBackup = caminhoDoBackup & "\" & novoNome
         Try
-            ' The target name is new, so no earlier backup is replaced. With
-            ' UICancelOption.DoNothing, cancelling the shell dialog raises no exception.
-            My.Computer.FileSystem.CopyFile(nomeOriginalBanco, caminhoDoBackup,
-             Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, 'exibe erro do sistema
-            Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing) '---- 'permite cancelar;
+            ' The target name is new, so no earlier backup is replaced. The copy with shell dialogs
+            ' (UIOption) fails under Mono for any path; an error is shown by the Catch below.
+            My.Computer.FileSystem.CopyFile(nomeOriginalBanco, caminhoDoBackup)
         Catch ex As Exception 'Erro ao copiar o arquivo
             MsgBox("Erro ao copiar banco de dados. O sistema retornou:" & vbNewLine & ex.Message)
             Exit Sub

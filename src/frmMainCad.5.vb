@@ -76,6 +76,7 @@ Partial Public Class frmMainCad
     ''' 5 RecPag, 6 TextoRecibo, 7 Local.
     ''' </summary>
     Private Sub ConfigurarGridRecibo()
+        IncluirColunasBinarias(dgvRecibo)
         If dgvRecibo.Columns.Count < 8 Then
             Exit Sub
         End If

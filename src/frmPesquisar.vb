@@ -120,6 +120,7 @@ Public Class frmPesquisar
     ''' table or no rows, so an empty result keeps the previous layout.
     ''' </summary>
     Private Sub ConfigurarGrid()
+        IncluirColunasBinarias(dgvPesquisar)
 
         If dSetPesquisar.Tables.Count <= 0 Then
             Exit Sub

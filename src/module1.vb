@@ -1934,6 +1934,19 @@ Module Module1
             Return True
         End If
     End Function
+    ''' <summary>
+    ''' Mono's DataGridView makes no column for a Byte() field (an array is a collection), so the grids' column
+    ''' indexes would not match their table's; this puts those columns back, hidden, where .NET has them.
+    ''' </summary>
+    Public Sub IncluirColunasBinarias(dgv As DataGridView)
+        Dim tabela As DataTable = TryCast(dgv.DataSource, DataTable)
+        If tabela Is Nothing Then Exit Sub
+        For Each coluna As DataColumn In tabela.Columns
+            If coluna.DataType Is GetType(Byte()) AndAlso Not dgv.Columns.Contains(coluna.ColumnName) Then
+                dgv.Columns.Insert(coluna.Ordinal, New DataGridViewImageColumn With {.Name = coluna.ColumnName, .DataPropertyName = coluna.ColumnName, .Visible = False})
+            End If
+        Next
+    End Sub
     Public Sub AddClique_ethereDLL()
         Dim strPath As String
         strPath = System.IO.Path.GetFullPath(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)) & "\ethere.dll"

@@ -11,25 +11,29 @@ Public Module Auxiliar
     ''' <summary>The program's StartupPath: under dotnet test, the folder of the test host.</summary>
     Public ReadOnly Pasta As String = Application.StartupPath
 
+    ''' <summary>Without pooling: a pooled embedded attachment left open makes the next new database fail.</summary>
+    Private Function Conexao(Optional pastaBanco As String = Nothing) As String
+        Return "User=SYSDBA;Password=masterkey;ServerType=1;Pooling=false;Database=" & Path.Combine(If(pastaBanco, Pasta), "erecibo.fdb")
+    End Function
+
     Public Sub NovoBanco()
         FbConnection.ClearAllPools()
         For Each nome In {"erecibo.fdb", "autor.dll", "serialKey.txt", "ereConfig.txt"}
             File.Delete(Path.Combine(Pasta, nome))
         Next
-        Dim conexao As String = "User=SYSDBA;Password=masterkey;ServerType=1;Database=" & Path.Combine(Pasta, "erecibo.fdb")
-        FbConnection.CreateDatabase(conexao)
+        FbConnection.CreateDatabase(Conexao)
         Dim script As New FbScript(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "erecibo.sql")))
         script.Parse()
-        Using c As New FbConnection(conexao)
+        Using c As New FbConnection(Conexao)
             Dim lote As New FbBatchExecution(c)
             lote.AppendSqlStatements(script)
             lote.Execute()
         End Using
     End Sub
 
-    ''' <summary>Runs a query on the test database and returns the first column of the first row.</summary>
-    Public Function Consultar(sql As String) As Object
-        Using c As New FbConnection("User=SYSDBA;Password=masterkey;ServerType=1;Database=" & Path.Combine(Pasta, "erecibo.fdb"))
+    ''' <summary>Runs a query on the test database (or the one in pastaBanco) and returns the first column of the first row.</summary>
+    Public Function Consultar(sql As String, Optional pastaBanco As String = Nothing) As Object
+        Using c As New FbConnection(Conexao(pastaBanco))
             c.Open()
             Return New FbCommand(sql, c).ExecuteScalar()
         End Using
@@ -45,6 +49,14 @@ Public Module Auxiliar
         d.Esperar()
         d.Dispose()
         Return frm
+    End Function
+
+    ''' <summary>Answer for a file dialog (Mono's): types the path as the file name and clicks Save or Open.</summary>
+    Public Function EscolherArquivo(caminho As String) As Action(Of Form)
+        Return Sub(f)
+                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = caminho
+                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+               End Sub
     End Function
 
     Public Sub FecharPrograma()

@@ -19,7 +19,8 @@ Public Module Separado
     Public Function RodarSeparado(cenario As String) As Integer
         Dim exe = Path.Combine(PastaSeparada, "eRecibo.Tests.exe")
         Using p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & cenario) With {.UseShellExecute = False})
-            p.WaitForExit(120000)
+            If Not p.WaitForExit(60000) Then p.Kill()
+            p.WaitForExit()
             Return p.ExitCode
         End Using
     End Function
