@@ -287,7 +287,7 @@ Public Class frmSenhaMaster
 
         End If
 
-        If novaSenha_str.Length > 0 Then
+        If novaSenha_str.Length > 0 Or senhaAtual_str.Length > 0 Then
 
             If Trim(txtSenhaAtual.Text) = str_senhaCodidificada Then
                 senhaValidada = True
