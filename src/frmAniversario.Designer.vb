@@ -77,6 +77,7 @@ Partial Class frmAniversario
         Me.dgvAnivDia.MultiSelect = False
         Me.dgvAnivDia.Name = "dgvAnivDia"
         Me.dgvAnivDia.RowHeadersVisible = False
+        Me.dgvAnivDia.RowTemplate.Height = 26
         Me.dgvAnivDia.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
         Me.dgvAnivDia.Size = New System.Drawing.Size(794, 111)
         Me.dgvAnivDia.TabIndex = 10
@@ -253,6 +254,7 @@ Partial Class frmAniversario
         Me.dgvAnivMes.MultiSelect = False
         Me.dgvAnivMes.Name = "dgvAnivMes"
         Me.dgvAnivMes.RowHeadersVisible = False
+        Me.dgvAnivMes.RowTemplate.Height = 26
         Me.dgvAnivMes.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
         Me.dgvAnivMes.Size = New System.Drawing.Size(794, 207)
         Me.dgvAnivMes.TabIndex = 11

@@ -24,12 +24,13 @@ Public Class frmAniversario
         bResult = Preencher_dSetAniversario
 
         ' Close does not leave Load, so the calls below still run. Each of them returns False
-        ' before touching a grid when the DataSet has no rows.
-        If bResult = False Then Me.Close()
+        ' before touching a grid when the DataSet has no rows. The Close is queued: under Mono a
+        ' modal form closed (and disposed) inside its own Load ended the whole program.
+        If bResult = False Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
 
         bResult = Preencher_dgvAnivDia
 
-        If bResult = False Then Me.Close()
+        If bResult = False Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
 
         bResult = Preencher_dgvAnivMes_NowNext(Now.Month)
         ' Next month wraps after December: 12 Mod 12 + 1 = 1, while 5 Mod 12 + 1 = 6. The order of
