@@ -461,7 +461,8 @@ Carregamentos: '======================================================
         Dim boolfileBancoExists As Boolean
         boolfileBancoExists = fileinfo_Banco.Exists
         If boolfileBancoExists = True Then
-            sConnString = "User=SYSDBA;Password=masterkey;Datasource=localhost;Port=3050;Dialect=3;Charset=NONE;Role=;Connection lifetime=15;Pooling=true;MinPoolSize=0;MaxPoolSize=50;Packet Size=8192;ServerType=1;Database="
+            ' No pooling: under Mono, End hung at exit while the pool detached attachments older than 15 s.
+            sConnString = "User=SYSDBA;Password=masterkey;Datasource=localhost;Port=3050;Dialect=3;Charset=NONE;Role=;Connection lifetime=15;Pooling=false;MinPoolSize=0;MaxPoolSize=50;Packet Size=8192;ServerType=1;Database="
             ' The database path is appended after "Database=", with "/" as the separator before
             ' the file name.
             sConnString = sConnString + Application.StartupPath + "/erecibo.fdb"
