@@ -712,15 +712,15 @@ Carregamentos: '======================================================
         If dSetCF.Tables(0).Rows(indexCmbNome).Item(11) IsNot Nothing Then
             strCpfCnpj = Trim(dSetCF.Tables(0).Rows(indexCmbNome).Item(11).ToString)
             ' More than 14 characters after trimming selects the CNPJ mask; 14 or fewer select the
-            ' CPF mask.
+            ' CPF mask. The mask is set before the text: under Mono, setting Mask clears the text.
             If strCpfCnpj.Length > 14 Then '######## CNPJ 
                 rdCnpj.Checked = True
-                txtCpf.Text = strCpfCnpj
                 txtCpf.Mask = "00,000,000/0000-00"
+                txtCpf.Text = strCpfCnpj
             Else '##############################    CPF
                 rdCPF.Checked = True
-                txtCpf.Text = strCpfCnpj
                 txtCpf.Mask = "000,000,000-00"
+                txtCpf.Text = strCpfCnpj
             End If
         Else
             rdCPF.Checked = True

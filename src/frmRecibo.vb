@@ -69,6 +69,7 @@ Public Class frmRecibo
     Private Sub frmRecibo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) _
                 Handles MyBase.Load
         ' Preencher GR com o dados a serem impressos ou copiados/colados num documento nativo.
+        FormatarCpfCnpj_ClienteEmpresa()
         If reciboSelecionado Then
             Preencher_ReciboSelecionado(intIdRecibo)
             reciboSelecionado = False
@@ -1121,6 +1122,9 @@ Public Class frmRecibo
                 MsgBox("Item  NÃO foi incluído.", MsgBoxStyle.Information, "ERRO...")
                 Return (-1)
             End If
+            ' The new row's key (IdRecibo), not its number: btnSalvarRecibo keeps it as intIdRecibo.
+            sqlComm = New FirebirdSql.Data.FirebirdClient.FbCommand("SELECT MAX(IdRecibo) FROM Recibo", conexaoFB)
+            Return Convert.ToInt32(sqlComm.ExecuteScalar())
         Catch ex As Exception
             MsgBox("Sem acesso ao banco de dados." & vbCrLf _
                    & ex.Message & vbCrLf _
@@ -1131,9 +1135,6 @@ Public Class frmRecibo
             conexaoFB.Close()
             Cursor.Current = Cursors.Default
         End Try
-        Dim Ultimo_ID As Integer
-        Ultimo_ID = Obter_UltimoNumeroRecibo()
-        Return (Ultimo_ID)
     End Function ' SalvarReciboNovo
     ''' <summary>
     ''' Overwrites every field, including client and number, of the row matched by IdReciboX.

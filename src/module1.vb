@@ -1625,9 +1625,12 @@ Module Module1
         '================= Filtra pelo Nome do cliente
         Dim strSQL As String = String.Empty
         strSQL = "SELECT * FROM Recibo WHERE IdCliente = @IdCliente ORDER BY NumRecibo"
+        If reciboPorPeriodo Then strSQL = "SELECT * FROM Recibo WHERE IdCliente = @IdCliente AND DiaRecibo BETWEEN @DiaInicial AND @DiaFinal ORDER BY NumRecibo"
         Dim command As FbCommand
         command = New FbCommand(strSQL, conexaoFB)
         command.Parameters.Add("@IdCliente", FbDbType.Integer).Value = IdClienteX
+        command.Parameters.Add("@DiaInicial", FbDbType.Date).Value = dteInicial
+        command.Parameters.Add("@DiaFinal", FbDbType.Date).Value = dteFinal
 
         '================= Preenchimento dataset
         Try
