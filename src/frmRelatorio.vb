@@ -617,6 +617,7 @@ Public Class frmRelatorio
     End Function
 
     Sub Configurar_dgvRecibo()
+        IncluirColunasBinarias(dgvRecibo)
 
 
         ' Resize can fire before any data is bound; with no rows the method returns before
