@@ -12,6 +12,11 @@ Public Class ReciboTests
 
     Public Sub New()
         NovoBanco()
+        ' The reports lie next to the program (strPathReport is its StartupPath, Pasta under the test host).
+        For Each rdlc In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "*.rdlc")
+            Dim destino = Path.Combine(Pasta, Path.GetFileName(rdlc))
+            If Path.GetFullPath(destino) <> Path.GetFullPath(rdlc) Then File.Copy(rdlc, destino, True)
+        Next
         Consultar("INSERT INTO Empresa (NomeEmpresa, EnderecoEmpresa, TelefoneEmpresa, CidadeEmpresa, CnpjEmpresa) VALUES ('Loja Exemplo', 'Rua do Comercio 1', '81 3333-0000', 'Olinda', '12.345.678/0001-90')")
         Consultar("INSERT INTO Cliente (NomeCliente, Endereco, Cidade, Estado, Telefone, Cpf, CliFor) VALUES ('Fulano de Tal', 'Rua das Flores 10', 'Recife', 'PE', '81 5555-1234', '123.456.789-01', 'T')")
     End Sub
@@ -86,6 +91,14 @@ Public Class ReciboTests
 
     <Fact>
     Public Sub Recibo_reaberto_da_grade_alterado_e_excluido()
+        Assert.Equal(0, RodarSeparado("ReciboTests.ReabrirAlterarExcluir"))
+    End Sub
+
+    ''' <summary>
+    ''' Tests that delete receipts run in a process of their own (Separado) and reach End only when every check
+    ''' passed: after deletes, the embedded engine's detach in the test host's next NovoBanco never returns.
+    ''' </summary>
+    Public Sub ReabrirAlterarExcluir()
         Recibo(1, "2024-03-10", "50", "Conserto de mesa.")
         Dim frm = Abrir()
         frm.dgvRecibo.Rows(0).Selected = True
@@ -105,6 +118,7 @@ Public Class ReciboTests
         Assert.Equal(80.0, CDbl(valor))
         Assert.Equal(0, CInt(Consultar("SELECT COUNT(*) FROM Recibo")))
         Assert.Equal(0, frm.dgvRecibo.Rows.Count)
+        End
     End Sub
 
     <Fact>
@@ -272,6 +286,10 @@ Public Class ReciboTests
 
     <Fact>
     Public Sub Excluir_depois_de_numero_e_chave_divergirem_apaga_o_recibo_novo()
+        Assert.Equal(0, RodarSeparado("ReciboTests.ExcluirAposDivergir"))
+    End Sub
+
+    Public Sub ExcluirAposDivergir()
         ' Keys 1 and 2 with numbers 1 and 2; once key 2 is gone the next receipt is number 2 with key 3.
         Recibo(1, "2024-03-10", "50", "Conserto de mesa.")
         Recibo(2, "2024-03-11", "60", "Conserto de cadeira.")
@@ -289,6 +307,7 @@ Public Class ReciboTests
         End Using
         Assert.Equal(1, CInt(Consultar("SELECT COUNT(*) FROM Recibo")))
         Assert.Equal(1, CInt(Consultar("SELECT IdRecibo FROM Recibo")))
+        End
     End Sub
 
     <Fact>
