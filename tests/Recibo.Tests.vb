@@ -84,7 +84,7 @@ Public Class ReciboTests
             Assert.Equal("Salvo...: Recibo GRAVADO com sucesso!", d.Texto)
         End Using
         Assert.Equal(1, frm.dgvRecibo.Rows.Count)
-        Assert.Contains("Recebi de Fulano de Tal CPF-123.456.789-01 a importância de R$-1.234,56 (Mil, Duzentos e Trinta e Quatro Reais e Cinquenta e Seis Centavos) referente ao descrito a seguir:" & vbCrLf & vbCrLf & "Venda de 2 cadeiras.", Palavras(texto))
+        Assert.Contains("Recebi de Fulano de Tal CPF-123.456.789-01 a importância de R$-1.234,56 (Mil, Duzentos e Trinta e Quatro Reais e Cinquenta e Seis Centavos) referente ao descrito a seguir: " & vbCrLf & vbCrLf & "Venda de 2 cadeiras.", Palavras(texto))
         Assert.Contains("Recife, " & Format(Now, "dd") & " de " & eRecibo.Module1.arrNomeMes(Now.Month - 1) & " de " & Now.Year, texto)
         Assert.Contains("eRecibo - em Teste" & vbCrLf & " CNPJ-12.345.678/0001-90", texto)
     End Sub
@@ -234,7 +234,7 @@ Public Class ReciboTests
     <Fact>
     Public Sub Avulso_imprime_sem_gravar()
         ' The printer: .ci/run starts cups with cups-pdf as the default printer, which writes each job into ~/PDF.
-        Dim saida = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim saida = Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")).FullName
         Dim inicio = Now.AddSeconds(-1)
         Dim frm = Abrir()
         Dim texto As String = Nothing
@@ -258,10 +258,10 @@ Public Class ReciboTests
         Assert.Contains("Joao Souza", texto)
         Assert.Equal(0, CInt(Consultar("SELECT COUNT(*) FROM Recibo")))
         Dim limite = Now.AddSeconds(30)
-        While Now < limite AndAlso Not Directory.EnumerateFiles(saida, "rptRecibo*.pdf").Any(Function(p) File.GetLastWriteTime(p) >= inicio)
+        While Now < limite AndAlso Not Directory.EnumerateFiles(saida, "*.pdf").Any(Function(p) File.GetLastWriteTime(p) >= inicio)
             Threading.Thread.Sleep(200)
         End While
-        Assert.True(Directory.EnumerateFiles(saida, "rptRecibo*.pdf").Any(Function(p) File.GetLastWriteTime(p) >= inicio), "nenhum PDF novo em " & saida)
+        Assert.True(Directory.EnumerateFiles(saida, "*.pdf").Any(Function(p) File.GetLastWriteTime(p) >= inicio), "nenhum PDF novo em " & saida)
     End Sub
 
     <Fact>

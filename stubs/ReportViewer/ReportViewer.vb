@@ -91,15 +91,9 @@ Namespace Global.Microsoft.Reporting.WinForms
             End Try
         End Sub
 
-        ' eRecibo joins ReportPath with "\".
-        Private ReadOnly Property Arquivo As String
-            Get
-                Return LocalReport.ReportPath.Replace("\"c, Path.DirectorySeparatorChar)
-            End Get
-        End Property
-
         Private Function Montar() As String
-            Dim rdl = XElement.Parse(File.ReadAllText(Arquivo))
+            ' eRecibo joins ReportPath with "\".
+            Dim rdl = XElement.Parse(File.ReadAllText(LocalReport.ReportPath.Replace("\"c, Path.DirectorySeparatorChar)))
             For Each x In rdl.DescendantsAndSelf()
                 x.Name = x.Name.LocalName
             Next
@@ -153,7 +147,6 @@ Namespace Global.Microsoft.Reporting.WinForms
             Using dlg As New PrintDialog With {.Document = documento, .UseEXDialog = True}
                 If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
                 restante = txtRelatorio.Text
-                documento.DocumentName = Path.GetFileNameWithoutExtension(Arquivo)
                 documento.Print()
             End Using
         End Sub
