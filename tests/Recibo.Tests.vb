@@ -66,8 +66,15 @@ Public Class ReciboTests
         Consultar("INSERT INTO Recibo (IdCliente, NumRecibo, DiaRecibo, ValorRecibo, RecPag, TextoRecibo, Local) VALUES (1, " & num & ", '" & dia & "', " & valor & ", 'T', '{\rtf1\ansi " & texto & "\par}', 'Recife')")
     End Sub
 
+    ' Tests where the program writes receipts run in a process of their own (Separado) and reach End only when every
+    ' check passed: after such writes, the embedded engine's detach in the test host's next NovoBanco never returns.
+
     <Fact>
     Public Sub Venda_gravada_vai_para_a_grade_e_o_relatorio_mostra_o_recibo()
+        Assert.Equal(0, RodarSeparado("ReciboTests.VendaGravada"))
+    End Sub
+
+    Public Sub VendaGravada()
         Dim frm = Abrir()
         Dim texto As String = Nothing
         Using d As New Dialogos(Acao(Sub(f)
@@ -87,6 +94,7 @@ Public Class ReciboTests
         Assert.Contains("Recebi de Fulano de Tal CPF-123.456.789-01 a importância de R$-1.234,56 (Mil, Duzentos e Trinta e Quatro Reais e Cinquenta e Seis Centavos) referente ao descrito a seguir: " & vbCrLf & vbCrLf & "Venda de 2 cadeiras.", Palavras(texto))
         Assert.Contains("Recife, " & Format(Now, "dd") & " de " & eRecibo.Module1.arrNomeMes(Now.Month - 1) & " de " & Now.Year, texto)
         Assert.Contains("eRecibo - em Teste" & vbCrLf & " CNPJ-12.345.678/0001-90", texto)
+        End
     End Sub
 
     <Fact>
@@ -94,10 +102,6 @@ Public Class ReciboTests
         Assert.Equal(0, RodarSeparado("ReciboTests.ReabrirAlterarExcluir"))
     End Sub
 
-    ''' <summary>
-    ''' Tests that delete receipts run in a process of their own (Separado) and reach End only when every check
-    ''' passed: after deletes, the embedded engine's detach in the test host's next NovoBanco never returns.
-    ''' </summary>
     Public Sub ReabrirAlterarExcluir()
         Recibo(1, "2024-03-10", "50", "Conserto de mesa.")
         Dim frm = Abrir()
@@ -211,6 +215,10 @@ Public Class ReciboTests
 
     <Fact>
     Public Sub Pagamento_troca_pagador_e_emitente()
+        Assert.Equal(0, RodarSeparado("ReciboTests.PagamentoGravado"))
+    End Sub
+
+    Public Sub PagamentoGravado()
         Dim frm = Abrir()
         Dim texto As String = Nothing
         Using d As New Dialogos(Acao(Sub(f)
@@ -229,6 +237,7 @@ Public Class ReciboTests
         Assert.Equal("F", Consultar("SELECT RecPag FROM Recibo"))
         Assert.Contains("Recebi de eRecibo - em Teste CNPJ-12.345.678/0001-90 a importância de R$-300,00 (Trezentos Reais)", Palavras(texto))
         Assert.Contains("Fulano de Tal" & vbCrLf & " CPF-123.456.789-01", texto)
+        End
     End Sub
 
     <Fact>
