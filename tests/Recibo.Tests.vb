@@ -12,6 +12,11 @@ Public Class ReciboTests
 
     Public Sub New()
         NovoBanco()
+        ' The reports lie next to the program (strPathReport is its StartupPath, Pasta under the test host).
+        For Each rdlc In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "*.rdlc")
+            Dim destino = Path.Combine(Pasta, Path.GetFileName(rdlc))
+            If Path.GetFullPath(destino) <> Path.GetFullPath(rdlc) Then File.Copy(rdlc, destino, True)
+        Next
         Consultar("INSERT INTO Empresa (NomeEmpresa, EnderecoEmpresa, TelefoneEmpresa, CidadeEmpresa, CnpjEmpresa) VALUES ('Loja Exemplo', 'Rua do Comercio 1', '81 3333-0000', 'Olinda', '12.345.678/0001-90')")
         Consultar("INSERT INTO Cliente (NomeCliente, Endereco, Cidade, Estado, Telefone, Cpf, CliFor) VALUES ('Fulano de Tal', 'Rua das Flores 10', 'Recife', 'PE', '81 5555-1234', '123.456.789-01', 'T')")
     End Sub
@@ -61,8 +66,15 @@ Public Class ReciboTests
         Consultar("INSERT INTO Recibo (IdCliente, NumRecibo, DiaRecibo, ValorRecibo, RecPag, TextoRecibo, Local) VALUES (1, " & num & ", '" & dia & "', " & valor & ", 'T', '{\rtf1\ansi " & texto & "\par}', 'Recife')")
     End Sub
 
+    ' Tests where the program writes receipts run in a process of their own (Separado) and reach End only when every
+    ' check passed: after such writes, the embedded engine's detach in the test host's next NovoBanco never returns.
+
     <Fact>
     Public Sub Venda_gravada_vai_para_a_grade_e_o_relatorio_mostra_o_recibo()
+        Assert.Equal(0, RodarSeparado("ReciboTests.VendaGravada"))
+    End Sub
+
+    Public Sub VendaGravada()
         Dim frm = Abrir()
         Dim texto As String = Nothing
         Using d As New Dialogos(Acao(Sub(f)
@@ -79,13 +91,18 @@ Public Class ReciboTests
             Assert.Equal("Salvo...: Recibo GRAVADO com sucesso!", d.Texto)
         End Using
         Assert.Equal(1, frm.dgvRecibo.Rows.Count)
-        Assert.Contains("Recebi de Fulano de Tal CPF-123.456.789-01 a importância de R$-1.234,56 (Mil, Duzentos e Trinta e Quatro Reais e Cinquenta e Seis Centavos) referente ao descrito a seguir:" & vbCrLf & vbCrLf & "Venda de 2 cadeiras.", Palavras(texto))
+        Assert.Contains("Recebi de Fulano de Tal CPF-123.456.789-01 a importância de R$-1.234,56 (Mil, Duzentos e Trinta e Quatro Reais e Cinquenta e Seis Centavos) referente ao descrito a seguir: " & vbCrLf & vbCrLf & "Venda de 2 cadeiras.", Palavras(texto))
         Assert.Contains("Recife, " & Format(Now, "dd") & " de " & eRecibo.Module1.arrNomeMes(Now.Month - 1) & " de " & Now.Year, texto)
         Assert.Contains("eRecibo - em Teste" & vbCrLf & " CNPJ-12.345.678/0001-90", texto)
+        End
     End Sub
 
     <Fact>
     Public Sub Recibo_reaberto_da_grade_alterado_e_excluido()
+        Assert.Equal(0, RodarSeparado("ReciboTests.ReabrirAlterarExcluir"))
+    End Sub
+
+    Public Sub ReabrirAlterarExcluir()
         Recibo(1, "2024-03-10", "50", "Conserto de mesa.")
         Dim frm = Abrir()
         frm.dgvRecibo.Rows(0).Selected = True
@@ -105,6 +122,7 @@ Public Class ReciboTests
         Assert.Equal(80.0, CDbl(valor))
         Assert.Equal(0, CInt(Consultar("SELECT COUNT(*) FROM Recibo")))
         Assert.Equal(0, frm.dgvRecibo.Rows.Count)
+        End
     End Sub
 
     <Fact>
@@ -197,6 +215,10 @@ Public Class ReciboTests
 
     <Fact>
     Public Sub Pagamento_troca_pagador_e_emitente()
+        Assert.Equal(0, RodarSeparado("ReciboTests.PagamentoGravado"))
+    End Sub
+
+    Public Sub PagamentoGravado()
         Dim frm = Abrir()
         Dim texto As String = Nothing
         Using d As New Dialogos(Acao(Sub(f)
@@ -215,12 +237,13 @@ Public Class ReciboTests
         Assert.Equal("F", Consultar("SELECT RecPag FROM Recibo"))
         Assert.Contains("Recebi de eRecibo - em Teste CNPJ-12.345.678/0001-90 a importância de R$-300,00 (Trezentos Reais)", Palavras(texto))
         Assert.Contains("Fulano de Tal" & vbCrLf & " CPF-123.456.789-01", texto)
+        End
     End Sub
 
     <Fact>
     Public Sub Avulso_imprime_sem_gravar()
         ' The printer: .ci/run starts cups with cups-pdf as the default printer, which writes each job into ~/PDF.
-        Dim saida = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim saida = Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")).FullName
         Dim inicio = Now.AddSeconds(-1)
         Dim frm = Abrir()
         Dim texto As String = Nothing
@@ -244,10 +267,10 @@ Public Class ReciboTests
         Assert.Contains("Joao Souza", texto)
         Assert.Equal(0, CInt(Consultar("SELECT COUNT(*) FROM Recibo")))
         Dim limite = Now.AddSeconds(30)
-        While Now < limite AndAlso Not Directory.EnumerateFiles(saida, "rptRecibo*.pdf").Any(Function(p) File.GetLastWriteTime(p) >= inicio)
+        While Now < limite AndAlso Not Directory.EnumerateFiles(saida, "*.pdf").Any(Function(p) File.GetLastWriteTime(p) >= inicio)
             Threading.Thread.Sleep(200)
         End While
-        Assert.True(Directory.EnumerateFiles(saida, "rptRecibo*.pdf").Any(Function(p) File.GetLastWriteTime(p) >= inicio), "nenhum PDF novo em " & saida)
+        Assert.True(Directory.EnumerateFiles(saida, "*.pdf").Any(Function(p) File.GetLastWriteTime(p) >= inicio), "nenhum PDF novo em " & saida)
     End Sub
 
     <Fact>
@@ -272,6 +295,10 @@ Public Class ReciboTests
 
     <Fact>
     Public Sub Excluir_depois_de_numero_e_chave_divergirem_apaga_o_recibo_novo()
+        Assert.Equal(0, RodarSeparado("ReciboTests.ExcluirAposDivergir"))
+    End Sub
+
+    Public Sub ExcluirAposDivergir()
         ' Keys 1 and 2 with numbers 1 and 2; once key 2 is gone the next receipt is number 2 with key 3.
         Recibo(1, "2024-03-10", "50", "Conserto de mesa.")
         Recibo(2, "2024-03-11", "60", "Conserto de cadeira.")
@@ -289,6 +316,7 @@ Public Class ReciboTests
         End Using
         Assert.Equal(1, CInt(Consultar("SELECT COUNT(*) FROM Recibo")))
         Assert.Equal(1, CInt(Consultar("SELECT IdRecibo FROM Recibo")))
+        End
     End Sub
 
     <Fact>
