@@ -696,7 +696,8 @@ Carregamentos: '======================================================
         txtDiaCadastro.Text = Convert.ToString(Format(datHoje, "dd/MM/yyyy"))
         datHoje = System.Convert.ToDateTime("01/01/1000")
         DateTime.TryParse(dSetCF.Tables(0).Rows(indexCmbNome).Item(8).ToString, datHoje)
-        If datHoje = System.Convert.ToDateTime("01/01/1000") Then
+        ' A null birthday fails TryParse, which leaves Date.MinValue, not 01/01/1000.
+        If datHoje <= System.Convert.ToDateTime("01/01/1000") Then
             txtAniversario.Text = ""
         Else
             txtAniversario.Text = Convert.ToString(Format(datHoje, "dd/MM/yyyy"))
@@ -712,15 +713,15 @@ Carregamentos: '======================================================
         If dSetCF.Tables(0).Rows(indexCmbNome).Item(11) IsNot Nothing Then
             strCpfCnpj = Trim(dSetCF.Tables(0).Rows(indexCmbNome).Item(11).ToString)
             ' More than 14 characters after trimming selects the CNPJ mask; 14 or fewer select the
-            ' CPF mask.
+            ' CPF mask. The mask goes first: under Mono, setting Mask empties the text.
             If strCpfCnpj.Length > 14 Then '######## CNPJ 
                 rdCnpj.Checked = True
-                txtCpf.Text = strCpfCnpj
                 txtCpf.Mask = "00,000,000/0000-00"
+                txtCpf.Text = strCpfCnpj
             Else '##############################    CPF
                 rdCPF.Checked = True
-                txtCpf.Text = strCpfCnpj
                 txtCpf.Mask = "000,000,000-00"
+                txtCpf.Text = strCpfCnpj
             End If
         Else
             rdCPF.Checked = True

@@ -418,7 +418,8 @@ Module Module1
 
         With mskTexto
             .TextMaskFormat = MaskFormat.IncludePromptAndLiterals
-            If .ValidateText Is Nothing = True Then
+            ' Mono's MaskedTextBox.ValidateText throws NotImplementedException: the same check, plainly.
+            If .MaskCompleted = False OrElse IsDate(.Text) = False Then
                 MsgBox("Data não está no formato válido.", MsgBoxStyle.Critical, "Corrigir data...")
                 Return False
             Else
@@ -1434,6 +1435,7 @@ Module Module1
         Return strFoto
     End Function
     Public Sub ApagarImagem(picX As PictureBox)
+        picX.Image = Nothing
         Dim g As Graphics = picX.CreateGraphics()
         g.Clear(picX.BackColor)
         g.Dispose()
