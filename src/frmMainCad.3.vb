@@ -697,7 +697,8 @@ Carregamentos: '======================================================
         txtDiaCadastro.Text = Convert.ToString(Format(datHoje, "dd/MM/yyyy"))
         datHoje = System.Convert.ToDateTime("01/01/1000")
         DateTime.TryParse(dSetCF.Tables(0).Rows(indexCmbNome).Item(8).ToString, datHoje)
-        If datHoje = System.Convert.ToDateTime("01/01/1000") Then
+        ' A null birthday fails TryParse, which leaves Date.MinValue, not 01/01/1000.
+        If datHoje <= System.Convert.ToDateTime("01/01/1000") Then
             txtAniversario.Text = ""
         Else
             txtAniversario.Text = Convert.ToString(Format(datHoje, "dd/MM/yyyy"))
