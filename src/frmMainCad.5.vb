@@ -8,14 +8,10 @@ Partial Public Class frmMainCad
 #Region "CONFIGURAÇÃO ereConfig.txt"
 
     ''' <summary>
-    ''' ereConfig.txt holds one value a line: strMinMax, xOrigem, yOrigem, wSize, hSize.
+    ''' ereConfig.txt holds one value a line: strMinMax, xOrigem, yOrigem, wSize, hSize. The defaults are
+    ''' Module1's initial values, still in place when Load finds no file.
     ''' </summary>
     Private Sub WriteConfigFile_Padrao()
-        strMinMax = "Normal"
-        xOrigem = 0
-        yOrigem = 0
-        wSize = 970
-        hSize = 720
         Write_configTXT()
     End Sub
 
