@@ -51,7 +51,6 @@ Public Class ServidorSmtp
 
 End Class
 
-<Collection("Programa")>
 Public Class MenusTests
     Implements IDisposable
 
@@ -80,19 +79,34 @@ Public Class MenusTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' frmEmail is already modal while its Load shows the "no server" box, and the answerer may reach it
+    ''' first (the box then takes OK): the form is driven once its Load is over and it is shown.
+    ''' </summary>
+    Private Shared Function DepoisDoAviso(acao As Action(Of Form)) As Action(Of Form)
+        Return Sub(f)
+                   If Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType().Name = "MessageBoxForm") Then
+                       AddHandler f.Shown, Sub() f.BeginInvoke(New Action(Sub() acao(f)))
+                   Else
+                       acao(f)
+                   End If
+               End Sub
+    End Function
+
     <Fact>
     Public Sub Email_configurar_grava_e_mostra_de_novo()
         Dim frm = AbrirPrograma(New Dialogos())
-        Using d As New Dialogos(DialogResult.OK, New Action(Of Form)(Sub(f)
-                                                                         Dim e = CType(f, eRecibo.frmEmail)
-                                                                         e.txtEmailOwner.Text = "loja@exemplo.com.br"
-                                                                         e.txtNome.Text = "loja"
-                                                                         e.txtSenha.Text = "segredo"
-                                                                         e.txtServidor.Text = "127.0.0.1"
-                                                                         e.txtPorta.Text = "2525"
-                                                                         e.chkSSL.Checked = False
-                                                                         e.btnOK.PerformClick()
-                                                                     End Sub))
+        Dim configurar = DepoisDoAviso(Sub(f)
+                                           Dim e = CType(f, eRecibo.frmEmail)
+                                           e.txtEmailOwner.Text = "loja@exemplo.com.br"
+                                           e.txtNome.Text = "loja"
+                                           e.txtSenha.Text = "segredo"
+                                           e.txtServidor.Text = "127.0.0.1"
+                                           e.txtPorta.Text = "2525"
+                                           e.chkSSL.Checked = False
+                                           e.btnOK.PerformClick()
+                                       End Sub)
+        Using d As New Dialogos(configurar, configurar)
             frm.emailConfigurar.PerformClick()
             Assert.Equal("Sem servidor...: Não há Servidor de email cadastrado.", d.Texto)
         End Using
@@ -112,25 +126,21 @@ Public Class MenusTests
 
     <Fact>
     Public Sub Email_configurar_recusa_servidor_ou_porta_vazios()
+        GravarEmail(2525)
         Dim frm = AbrirPrograma(New Dialogos())
-        Using d As New Dialogos(DialogResult.OK, New Action(Of Form)(Sub(f)
-                                                                         Dim e = CType(f, eRecibo.frmEmail)
-                                                                         e.txtEmailOwner.Text = "loja@exemplo.com.br"
-                                                                         e.txtNome.Text = "loja"
-                                                                         e.txtSenha.Text = "segredo"
-                                                                         e.txtPorta.Text = "2525"
-                                                                         e.btnOK.PerformClick()
-                                                                         e.txtServidor.Text = "127.0.0.1"
-                                                                         e.txtPorta.Text = " "
-                                                                         e.btnOK.PerformClick()
-                                                                         e.btnSair.PerformClick()
-                                                                     End Sub))
+        Using d As New Dialogos(New Action(Of Form)(Sub(f)
+                                                        Dim e = CType(f, eRecibo.frmEmail)
+                                                        e.txtServidor.Text = ""
+                                                        e.btnOK.PerformClick()
+                                                        e.txtServidor.Text = "smtp.exemplo.com.br"
+                                                        e.txtPorta.Text = " "
+                                                        e.btnOK.PerformClick()
+                                                        e.btnSair.PerformClick()
+                                                    End Sub))
             frm.emailConfigurar.PerformClick()
-            d.Esperar()
-            Assert.Contains("Nome do servidor...: Preencher nome do servidor de email.", d.Mensagens)
-            Assert.Contains("Porta...: Preencher porta do servidor de email.", d.Mensagens)
+            Assert.Equal("Nome do servidor...: Preencher nome do servidor de email." & vbLf & "Porta...: Preencher porta do servidor de email.", d.Texto)
         End Using
-        Assert.Equal(0, Consultar("SELECT COUNT(*) FROM Email"))
+        Assert.Equal("127.0.0.1:2525", Consultar("SELECT Servidor || ':' || Porta FROM Email"))
     End Sub
 
     <Fact>
