@@ -80,34 +80,32 @@ Public Class MenusTests
     End Sub
 
     ''' <summary>
-    ''' Drives a form once no message box is open: frmEmail is already modal while its Load shows the
-    ''' "no server" box, so either may get its answer first (the box takes OK).
+    ''' frmEmail is already modal while its Load shows the "no server" box, and the answerer may reach it
+    ''' first (the box then takes OK): the form is driven once its Load is over and it is shown.
     ''' </summary>
-    Private Shared Function SemAviso(acao As Action(Of Form)) As Action(Of Form)
-        Dim esperar As Action(Of Form) = Nothing
-        esperar = Sub(f)
-                      If Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType().Name = "MessageBoxForm") Then
-                          f.BeginInvoke(New Action(Sub() esperar(f)))
-                      Else
-                          acao(f)
-                      End If
-                  End Sub
-        Return esperar
+    Private Shared Function DepoisDoAviso(acao As Action(Of Form)) As Action(Of Form)
+        Return Sub(f)
+                   If Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType().Name = "MessageBoxForm") Then
+                       AddHandler f.Shown, Sub() f.BeginInvoke(New Action(Sub() acao(f)))
+                   Else
+                       acao(f)
+                   End If
+               End Sub
     End Function
 
     <Fact>
     Public Sub Email_configurar_grava_e_mostra_de_novo()
         Dim frm = AbrirPrograma(New Dialogos())
-        Dim configurar = SemAviso(Sub(f)
-                                      Dim e = CType(f, eRecibo.frmEmail)
-                                      e.txtEmailOwner.Text = "loja@exemplo.com.br"
-                                      e.txtNome.Text = "loja"
-                                      e.txtSenha.Text = "segredo"
-                                      e.txtServidor.Text = "127.0.0.1"
-                                      e.txtPorta.Text = "2525"
-                                      e.chkSSL.Checked = False
-                                      e.btnOK.PerformClick()
-                                  End Sub)
+        Dim configurar = DepoisDoAviso(Sub(f)
+                                           Dim e = CType(f, eRecibo.frmEmail)
+                                           e.txtEmailOwner.Text = "loja@exemplo.com.br"
+                                           e.txtNome.Text = "loja"
+                                           e.txtSenha.Text = "segredo"
+                                           e.txtServidor.Text = "127.0.0.1"
+                                           e.txtPorta.Text = "2525"
+                                           e.chkSSL.Checked = False
+                                           e.btnOK.PerformClick()
+                                       End Sub)
         Using d As New Dialogos(configurar, configurar)
             frm.emailConfigurar.PerformClick()
             Assert.Equal("Sem servidor...: Não há Servidor de email cadastrado.", d.Texto)
