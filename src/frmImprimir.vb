@@ -44,6 +44,7 @@ Public Class frmImprimir
         If dGridImprimir.Rows.Count <= 0 Then
             Exit Sub
         End If
+        IncluirColunasBinarias(dGridImprimir)
         dGridImprimir.Columns(0).Visible = False
         dGridImprimir.Columns(12).Visible = False
         dGridImprimir.Columns(13).Visible = False
@@ -132,7 +133,8 @@ Public Class frmImprimir
     Private Sub chkTudo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTudo.CheckedChanged
         If chkTudo.Checked Then
             For i As Integer = 0 To dGridImprimir.Rows.Count - 1
-                dGridImprimir.Rows(i).Cells(2).Selected = True
+                ' A cell selected under Mono selects no row, even with FullRowSelect: the row itself is selected.
+                dGridImprimir.Rows(i).Selected = True
             Next
         Else
             dGridImprimir.ClearSelection()

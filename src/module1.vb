@@ -1947,7 +1947,9 @@ Module Module1
         Dim tabela As DataTable = TryCast(dgv.DataSource, DataTable)
         If tabela Is Nothing Then Exit Sub
         For Each coluna As DataColumn In tabela.Columns
-            If coluna.DataType Is GetType(Byte()) AndAlso Not dgv.Columns.Contains(coluna.ColumnName) Then
+            If coluna.DataType Is GetType(Byte()) Then
+                ' One put back before stays first when the grid is bound again: it goes back to its place.
+                If dgv.Columns.Contains(coluna.ColumnName) Then dgv.Columns.Remove(coluna.ColumnName)
                 dgv.Columns.Insert(coluna.Ordinal, New DataGridViewImageColumn With {.Name = coluna.ColumnName, .DataPropertyName = coluna.ColumnName, .Visible = False})
             End If
         Next

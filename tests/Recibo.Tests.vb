@@ -69,7 +69,7 @@ Public Class ReciboTests
     ' Tests where the program writes receipts run in a process of their own (Separado) and reach End only when every
     ' check passed: after such writes, the embedded engine's detach in the test host's next NovoBanco never returns.
 
-    <Fact(Skip:="Issue 3 unfinished: fails or hangs under Mono here")>
+    <Fact>
     Public Sub Venda_gravada_vai_para_a_grade_e_o_relatorio_mostra_o_recibo()
         Assert.Equal(0, RodarSeparado("ReciboTests.VendaGravada"))
     End Sub
@@ -97,7 +97,7 @@ Public Class ReciboTests
         End
     End Sub
 
-    <Fact(Skip:="Issue 3 unfinished: fails or hangs under Mono here")>
+    <Fact>
     Public Sub Recibo_reaberto_da_grade_alterado_e_excluido()
         Assert.Equal(0, RodarSeparado("ReciboTests.ReabrirAlterarExcluir"))
     End Sub
@@ -118,14 +118,14 @@ Public Class ReciboTests
                                      End Sub), DialogResult.OK, DialogResult.Yes)
             frm.tstRecibo.PerformClick()
         End Using
-        Assert.Equal("1 Conserto de mesa.", Trim(aberto))
+        Assert.Equal("1 Conserto de mesa.", aberto.Trim())
         Assert.Equal(80.0, CDbl(valor))
         Assert.Equal(0, CInt(Consultar("SELECT COUNT(*) FROM Recibo")))
         Assert.Equal(0, frm.dgvRecibo.Rows.Count)
         End
     End Sub
 
-    <Fact(Skip:="Issue 3 unfinished: fails or hangs under Mono here")>
+    <Fact>
     Public Sub Listar_por_periodo_e_Relatorios_listam_e_reimprimem()
         Recibo(1, "2024-03-10", "50", "Conserto de mesa.")
         Recibo(2, "2024-05-20", "1234.56", "Venda de cadeiras.")
@@ -157,7 +157,7 @@ Public Class ReciboTests
         Assert.Contains("Recife, 20 de Maio de 2024", texto)
     End Sub
 
-    <Fact(Skip:="Issue 3 unfinished: fails or hangs under Mono here")>
+    <Fact>
     Public Sub Relatorios_Cliente_e_Imprimir_mostram_os_dados_dos_clientes()
         Consultar("INSERT INTO Cliente (NomeCliente, Endereco, Cidade, Estado, Telefone, Cpf, CliFor) VALUES ('Beltrana Souza', 'Av. Boa Viagem 200', 'Recife', 'PE', '81 5555-9876', '987.654.321-00', 'T')")
         Dim frm = Abrir()
@@ -240,7 +240,7 @@ Public Class ReciboTests
         End
     End Sub
 
-    <Fact(Skip:="Issue 3 unfinished: fails or hangs under Mono here")>
+    <Fact>
     Public Sub Avulso_imprime_sem_gravar()
         ' The printer: .ci/run starts cups with cups-pdf as the default printer, which writes each job into ~/PDF.
         Dim saida = Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")).FullName
