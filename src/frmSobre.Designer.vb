@@ -27,11 +27,11 @@ Partial Class frmSobre
         '
         Me.lblTexto.Location = New System.Drawing.Point(20, 20)
         Me.lblTexto.Name = "lblTexto"
-        Me.lblTexto.Size = New System.Drawing.Size(300, 70)
+        Me.lblTexto.Size = New System.Drawing.Size(300, 90)
         '
         'btnOk
         '
-        Me.btnOk.Location = New System.Drawing.Point(245, 105)
+        Me.btnOk.Location = New System.Drawing.Point(245, 120)
         Me.btnOk.Name = "btnOk"
         Me.btnOk.Size = New System.Drawing.Size(75, 25)
         Me.btnOk.TabIndex = 0
@@ -41,7 +41,7 @@ Partial Class frmSobre
         '
         Me.AcceptButton = Me.btnOk
         Me.CancelButton = Me.btnOk
-        Me.ClientSize = New System.Drawing.Size(340, 150)
+        Me.ClientSize = New System.Drawing.Size(340, 160)
         Me.Controls.Add(Me.lblTexto)
         Me.Controls.Add(Me.btnOk)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog

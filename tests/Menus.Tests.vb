@@ -197,12 +197,13 @@ Public Class MenusTests
             GravarCliente("Bruno", "bruno@exemplo.com.br", New Date(1985, Now.Month, If(Now.Day = 1, 2, 1)))
             GravarCliente("Carla", "carla@exemplo.com.br", New Date(1979, Now.Month Mod 12 + 1, 10))
             Dim frm = AbrirPrograma(New Dialogos())
-            Dim hoje = "", mes As New List(Of String)
+            Dim hoje = "", mes As New List(Of String), titulos As New List(Of String)
             Using d As New Dialogos(New Action(Of Form)(Sub(f)
                                                             Dim a = CType(f, eRecibo.frmAniversario)
                                                             hoje = CStr(a.dgvAnivDia.Rows(0).Cells(1).Value)
                                                             For Each r As DataGridViewRow In a.dgvAnivMes.Rows
                                                                 mes.Add(CStr(r.Cells(1).Value))
+                                                                titulos.Add(CStr(r.Cells(0).Value))
                                                             Next
                                                             Clicar(a.dgvAnivMes, mes.IndexOf("Ana"), 4)
                                                             a.txtSubject.Text = "Feliz aniversario"
@@ -215,6 +216,8 @@ Public Class MenusTests
             End Using
             Assert.Equal("Ana", hoje)
             Assert.Equal({"Bruno", "Ana", "Carla"}, mes.Where(Function(n) n <> "").ToArray())
+            ' In December the next month's block is January of the next year.
+            Assert.Contains(eRecibo.Module1.arrNomeMes(Now.AddMonths(1).Month - 1) & "/" & Now.AddMonths(1).Year, titulos)
             Dim texto = smtp.Texto
             Assert.Contains("To: ana@exemplo.com.br", texto)
             Assert.Contains("Subject: Feliz aniversario", texto)
