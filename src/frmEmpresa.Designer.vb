@@ -28,7 +28,7 @@ Partial Class frmEmpresa
         Me.Label4 = New System.Windows.Forms.Label()
         Me.txtCidade = New System.Windows.Forms.TextBox()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.txtCnpj = New System.Windows.Forms.TextBox()
+        Me.txtCnpj = New System.Windows.Forms.MaskedTextBox()
         Me.picLogo = New System.Windows.Forms.PictureBox()
         Me.btnLogo = New System.Windows.Forms.Button()
         Me.btnSalvar = New System.Windows.Forms.Button()
@@ -106,7 +106,7 @@ Partial Class frmEmpresa
         'txtCnpj
         '
         Me.txtCnpj.Location = New System.Drawing.Point(130, 140)
-        Me.txtCnpj.MaxLength = 18
+        Me.txtCnpj.Mask = "00,000,000/0000-00"
         Me.txtCnpj.Name = "txtCnpj"
         Me.txtCnpj.Size = New System.Drawing.Size(290, 20)
         Me.txtCnpj.TabIndex = 4
@@ -183,7 +183,7 @@ Partial Class frmEmpresa
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents txtCidade As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents txtCnpj As System.Windows.Forms.TextBox
+    Friend WithEvents txtCnpj As System.Windows.Forms.MaskedTextBox
     Friend WithEvents picLogo As System.Windows.Forms.PictureBox
     Friend WithEvents btnLogo As System.Windows.Forms.Button
     Friend WithEvents btnSalvar As System.Windows.Forms.Button

@@ -247,7 +247,7 @@ Public Class CadastroTests
                                     emp.txtEndereco.Text = endereco
                                     emp.txtTelefone.Text = "81 2222-1111"
                                     emp.txtCidade.Text = "Recife"
-                                    emp.txtCnpj.Text = "12.345.678/0001-95"
+                                    emp.txtCnpj.Text = "12345678000195"
                                     If logo <> "" Then emp.btnLogo.PerformClick()
                                     emp.btnSalvar.PerformClick()
                                 End Sub)}
