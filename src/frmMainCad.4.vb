@@ -619,6 +619,7 @@ Partial Public Class frmMainCad
         txtDiaFinal.Text = ""
 
         rdCPF.Checked = True
+        txtCpf.Mask = "000,000,000-00"
         txtCpf.Text = ""
         'tratamento da sub ApagarImagem() e strCaminhopicture, os quais retiram a foto do formulário e seu caminho
         ApagarImagem(Me.picFoto)

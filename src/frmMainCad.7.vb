@@ -159,12 +159,17 @@ Partial Public Class frmMainCad
     ''' </summary>
     Private Sub txtNome_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtNome.KeyDown, _
             txtEndereco.KeyDown, txtCidade.KeyDown, txtTelefone.KeyDown, txtEmail.KeyDown, txtComentario.KeyDown, _
-            txtCep.KeyDown, txtCpf.KeyDown, txtAniversario.KeyDown, cmbNome.KeyDown, cmbUF.KeyDown, _
+            txtCep.KeyDown, txtCpf.KeyDown, txtAniversario.KeyDown, cmbNome.KeyDown, _
             txtDiaInicial.KeyDown, txtDiaFinal.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             ProcessTabKey(True)
         End If
+    End Sub
+
+    ''' <summary>Under Mono cmbUF, with its AutoComplete, raises no KeyDown once a letter is typed in it; PreviewKeyDown still comes.</summary>
+    Private Sub cmbUF_PreviewKeyDown(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs) Handles cmbUF.PreviewKeyDown
+        If e.KeyCode = Keys.Enter Then ProcessTabKey(True)
     End Sub
 
 #End Region

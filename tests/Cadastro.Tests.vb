@@ -173,7 +173,7 @@ Public Class CadastroTests
     End Sub
 
     <Fact>
-    Public Sub Cnpj_nao_passa_pela_conta_do_cpf_e_volta_como_cnpj()
+    Public Sub Cnpj_nao_passa_pela_conta_do_cpf_e_Novo_volta_ao_cpf()
         Dim frm = AbrirPrograma(New Dialogos())
         Novo(frm, "Empresa Y")
         frm.rdCnpj.PerformClick()
@@ -181,6 +181,13 @@ Public Class CadastroTests
         frm.btnSalvarCadMax.PerformClick()
         Assert.Equal("12.345.678/0001-95", Consultar("SELECT Cpf FROM Cliente"))
         Assert.True(frm.rdCnpj.Checked)
+        Using d As New Dialogos()
+            Novo(frm, "Ana")
+            frm.txtCpf.Text = "52998224725"
+            frm.btnSalvarCadMax.PerformClick()
+            Assert.Equal("", d.Texto)
+        End Using
+        Assert.Equal("529.982.247-25", Consultar("SELECT Cpf FROM Cliente WHERE NomeCliente='Ana'"))
     End Sub
 
     <Fact>
@@ -222,12 +229,15 @@ Public Class CadastroTests
     Public Sub Enter_percorre_os_campos_e_Salvar_fica_cinza_ate_digitar()
         Dim frm = AbrirPrograma(New Dialogos())
         Assert.False(frm.btnSalvarCadMax.Enabled)
-        ' Mono's SendKeys does not reach the control: Enter is raised on the focused field as its key press does.
+        ' Mono's SendKeys does not reach the control: Enter is raised on the focused field as its key press does,
+        ' PreviewKeyDown and then KeyDown.
+        Dim previa = GetType(Control).GetMethod("OnPreviewKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim tecla = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim atual As Control = frm.cmbNome
         atual.Focus()
         For Each proximo As Control In {frm.txtNome, frm.txtTelefone, frm.txtEndereco, frm.txtCidade, frm.cmbUF, frm.txtCep,
                                         frm.txtEmail, frm.txtComentario, frm.txtAniversario, frm.txtCpf, frm.txtNome}
+            previa.Invoke(atual, {New PreviewKeyDownEventArgs(Keys.Enter)})
             tecla.Invoke(atual, {New KeyEventArgs(Keys.Enter)})
             Assert.True(proximo.Focused, proximo.Name)
             atual = proximo
