@@ -43,10 +43,7 @@ Public Class CadastroTests
 
     ''' <summary>Answers SelecionarImagem: OK to its question, then the file typed in Mono's file dialog.</summary>
     Private Shared Function Escolher(caminho As String) As Object()
-        Return {DialogResult.OK, New Action(Of Form)(Sub(f)
-                                                          f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = caminho
-                                                          f.AcceptButton.PerformClick()
-                                                      End Sub)}
+        Return {DialogResult.OK, EscolherArquivo(caminho)}
     End Function
 
     ''' <summary>Novo, then a name, as a user starts a record.</summary>
