@@ -1,6 +1,5 @@
 Option Compare Text
 
-Imports System.IO
 Imports FirebirdSql.Data.FirebirdClient
 
 ''' <summary>
@@ -23,14 +22,8 @@ Public Class frmEmpresa
     End Sub
 
     Private Sub btnLogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogo.Click
-        Dim strLogo As String = SelecionarImagem(picLogo)
-        If strLogo = String.Empty Then Exit Sub
-        If strLogo <> "apagar" Then
-            Dim stream As MemoryStream = ConvertImageFiletoMemoryStream(strLogo)
-            If stream Is Nothing Then Exit Sub
-            picLogo.Image = Image.FromStream(stream)
-        End If
-        strPathLogo = strLogo
+        Dim strLogo As String = SelecionarEMostrarImagem(picLogo)
+        If strLogo <> String.Empty Then strPathLogo = strLogo
     End Sub
 
     Private Sub btnSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvar.Click

@@ -1,6 +1,5 @@
 Option Compare Text
 
-Imports System.IO
 Imports FirebirdSql.Data.FirebirdClient
 
 Partial Public Class frmMainCad
@@ -116,15 +115,9 @@ Partial Public Class frmMainCad
     End Sub
 
     Private Sub btnSelFoto_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnSelFoto.Click
-        Dim strFoto As String = SelecionarImagem(picFoto)
-        ' Empty: the file dialog was cancelled and nothing changes.
+        Dim strFoto As String = SelecionarEMostrarImagem(picFoto)
+        ' Empty: nothing changes.
         If strFoto = String.Empty Then Exit Sub
-        If strFoto <> "apagar" Then
-            Dim stream As MemoryStream = ConvertImageFiletoMemoryStream(strFoto)
-            If stream Is Nothing Then Exit Sub
-            picFoto.Image = Image.FromStream(stream)
-            picFoto.SizeMode = PictureBoxSizeMode.StretchImage
-        End If
         strPathFoto = strFoto
         btnSalvarCadMax.Enabled = True
     End Sub

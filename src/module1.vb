@@ -1434,6 +1434,19 @@ Module Module1
         End With
         Return strFoto
     End Function
+    ''' <summary>
+    ''' SelecionarImagem with the picked file shown in picX. Returns its path, "apagar", or empty when nothing
+    ''' changes (dialog cancelled, or a file that is no image).
+    ''' </summary>
+    Public Function SelecionarEMostrarImagem(picX As PictureBox) As String
+        Dim strImagem As String = SelecionarImagem(picX)
+        If strImagem = String.Empty Or strImagem = "apagar" Then Return strImagem
+        Dim stream As MemoryStream = ConvertImageFiletoMemoryStream(strImagem)
+        If stream Is Nothing Then Return String.Empty
+        picX.Image = Image.FromStream(stream)
+        picX.SizeMode = PictureBoxSizeMode.StretchImage
+        Return strImagem
+    End Function
     Public Sub ApagarImagem(picX As PictureBox)
         picX.Image = Nothing
         Dim g As Graphics = picX.CreateGraphics()
