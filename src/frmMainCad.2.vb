@@ -46,7 +46,7 @@ Partial Public Class frmMainCad
     End Function
 
 
-    Private Sub frmMainCad_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMainCad_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosing, Me.ResizeEnd
         ' Position and size are stored only in the Normal state. A minimized window reports an
         ' off-screen location of -32000, and a maximized one reports the screen's bounds, so
         ' either would restore badly. In those states this handler leaves the stored values as

@@ -171,18 +171,6 @@ Partial Public Class frmMainCad
         DirectCast(sender, MaskedTextBox).SelectionStart = 0
     End Sub
 
-    Private Sub frmMainCad_ResizeEnd(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ResizeEnd
-        ' As FormClosing: only the Normal state has a place and size worth restoring.
-        If Me.WindowState = FormWindowState.Normal Then
-            strMinMax = "Normal"
-            xOrigem = Me.Location.X
-            yOrigem = Me.Location.Y
-            wSize = Me.Size.Width
-            hSize = Me.Size.Height
-            Write_configTXT()
-        End If
-    End Sub
-
     Private Sub mnuCadEmpresaX_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCadEmpresaX.Click
         Dim wnd As New frmEmpresa
         wnd.ShowDialog()
