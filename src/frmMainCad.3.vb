@@ -620,9 +620,10 @@ Carregamentos: '======================================================
 
     End Sub
 
-    Private Sub txtAniversario_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAniversario.Click, txtCep.Click, txtCpf.Click
+    Private Sub txtAniversario_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAniversario.Click, txtCep.Click, txtCpf.Click, _
+            txtDiaInicial.Click, txtDiaFinal.Click, txtAniversario.Enter, txtCep.Enter, txtCpf.Enter, txtDiaInicial.Enter, txtDiaFinal.Enter
         ' Moves the caret to the start of the mask, so typing begins at the first position
-        ' whatever spot was clicked.
+        ' whatever spot was clicked. Enter does the same for a box reached by Enter or Tab (Mono keeps the caret there).
         DirectCast(sender, MaskedTextBox).SelectionStart = 0
     End Sub
 

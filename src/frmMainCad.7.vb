@@ -167,10 +167,6 @@ Partial Public Class frmMainCad
 
 #End Region
 
-    Private Sub txtDiaInicial_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles txtDiaInicial.Click, txtDiaFinal.Click
-        DirectCast(sender, MaskedTextBox).SelectionStart = 0
-    End Sub
-
     Private Sub mnuCadEmpresaX_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCadEmpresaX.Click
         Dim wnd As New frmEmpresa
         wnd.ShowDialog()

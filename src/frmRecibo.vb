@@ -1029,16 +1029,11 @@ Public Class frmRecibo
     Private Sub btnNovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
             Handles btnNovo.Click
         intIdRecibo = -1
-        If rdAvulso.Checked Then
-            intNumRecibo = 0
-            lblNumRecibo.Text = intNumRecibo.ToString
-        Else
-            ' The number is read again from the database for each new receipt so it follows the
-            ' last one saved.
-            intMaxNumRecibo = Obter_UltimoNumeroRecibo()
-            intNumRecibo = intMaxNumRecibo + 1
-            lblNumRecibo.Text = intNumRecibo.ToString
-        End If
+        ' The number is read again from the database for each new receipt so it follows the
+        ' last one saved; AVULSO, never saved, shows 00 and keeps it for a VENDA or PAGAMENTO clicked next.
+        intMaxNumRecibo = Obter_UltimoNumeroRecibo()
+        intNumRecibo = intMaxNumRecibo + 1
+        lblNumRecibo.Text = If(rdAvulso.Checked, "00", intNumRecibo.ToString)
         rchRecibo.Text = String.Empty
         txtDia.Text = Format(Now, "dd/MM/yyyy")
         ' A place typed for the previous receipt is kept.

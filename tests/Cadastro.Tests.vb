@@ -242,6 +242,19 @@ Public Class CadastroTests
         Assert.False(frm.btnSalvarCadMax.Enabled)
         frm.txtCidade.Text = "Recife"
         Assert.True(frm.btnSalvarCadMax.Enabled)
+        ' After Novo has emptied it, a masked box reached with Enter takes the typed digits from its first position.
+        Dim letra = GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim digitar = Sub(texto As String)
+                          For Each c In texto
+                              letra.Invoke(frm.txtCep, {New KeyPressEventArgs(c)})
+                          Next
+                      End Sub
+        digitar("50000123")
+        frm.btnNovoCadMax.PerformClick()
+        frm.cmbUF.Focus()
+        previa.Invoke(frm.cmbUF, {New PreviewKeyDownEventArgs(Keys.Enter)})
+        digitar("11020000")
+        Assert.Equal("11020-000", frm.txtCep.Text)
     End Sub
 
     ''' <summary>Fills and saves frmEmpresa through the menu; a logo path is picked with btnLogo first.</summary>

@@ -274,6 +274,29 @@ Public Class ReciboTests
     End Sub
 
     <Fact>
+    Public Sub Venda_depois_de_Avulso_e_Novo_grava_o_proximo_numero()
+        Assert.Equal(0, RodarSeparado("ReciboTests.VendaAposAvulso"))
+    End Sub
+
+    Public Sub VendaAposAvulso()
+        Recibo(1, "2024-03-10", "50", "Conserto de mesa.")
+        Dim frm = Abrir()
+        Using d As New Dialogos(Acao(Sub(f)
+                                         Dim r = CType(f, eRecibo.frmRecibo)
+                                         r.rdAvulso.PerformClick()
+                                         r.btnNovo.PerformClick()
+                                         r.rdVenda.PerformClick()
+                                         Digitar(r, "Venda nova.", "10,00")
+                                         r.btnSalvarRecibo.PerformClick()
+                                         r.Close()
+                                     End Sub), DialogResult.OK)
+            frm.tstRecibo.PerformClick()
+        End Using
+        Assert.Equal(2, CInt(Consultar("SELECT MAX(NumRecibo) FROM Recibo")))
+        End
+    End Sub
+
+    <Fact>
     Public Sub Salvar_recusa_texto_vazio_e_valor_zero()
         Dim frm = Abrir()
         Dim semTexto As Boolean = True
