@@ -274,29 +274,6 @@ Public Class ReciboTests
     End Sub
 
     <Fact>
-    Public Sub Venda_depois_de_Avulso_e_Novo_grava_o_proximo_numero()
-        Assert.Equal(0, RodarSeparado("ReciboTests.VendaAposAvulso"))
-    End Sub
-
-    Public Sub VendaAposAvulso()
-        Recibo(1, "2024-03-10", "50", "Conserto de mesa.")
-        Dim frm = Abrir()
-        Using d As New Dialogos(Acao(Sub(f)
-                                         Dim r = CType(f, eRecibo.frmRecibo)
-                                         r.rdAvulso.PerformClick()
-                                         r.btnNovo.PerformClick()
-                                         r.rdVenda.PerformClick()
-                                         Digitar(r, "Venda nova.", "10,00")
-                                         r.btnSalvarRecibo.PerformClick()
-                                         r.Close()
-                                     End Sub), DialogResult.OK)
-            frm.tstRecibo.PerformClick()
-        End Using
-        Assert.Equal(2, CInt(Consultar("SELECT MAX(NumRecibo) FROM Recibo")))
-        End
-    End Sub
-
-    <Fact>
     Public Sub Salvar_recusa_texto_vazio_e_valor_zero()
         Dim frm = Abrir()
         Dim semTexto As Boolean = True
@@ -322,21 +299,28 @@ Public Class ReciboTests
     End Sub
 
     Public Sub ExcluirAposDivergir()
-        ' Keys 1 and 2 with numbers 1 and 2; once key 2 is gone the next receipt is number 2 with key 3.
+        ' Keys 1 and 2 with numbers 1 and 2; once key 2 is gone the next receipt is number 2 with key 3,
+        ' also when AVULSO and Novo come before VENDA.
         Recibo(1, "2024-03-10", "50", "Conserto de mesa.")
         Recibo(2, "2024-03-11", "60", "Conserto de cadeira.")
         Consultar("DELETE FROM Recibo WHERE IdRecibo = 2")
         Dim frm = Abrir()
+        Dim numero As Object = Nothing
         Using d As New Dialogos(Acao(Sub(f)
                                          Dim r = CType(f, eRecibo.frmRecibo)
+                                         r.rdAvulso.PerformClick()
+                                         r.btnNovo.PerformClick()
+                                         r.rdVenda.PerformClick()
                                          Digitar(r, "Venda nova.", "10,00")
                                          r.btnSalvarRecibo.PerformClick()
+                                         numero = Consultar("SELECT NumRecibo FROM Recibo WHERE IdRecibo = 3")
                                          r.btnExcluir.PerformClick()
                                          r.Close()
                                      End Sub), DialogResult.OK, DialogResult.Yes)
             frm.tstRecibo.PerformClick()
             Assert.DoesNotContain("NÃO", d.Texto)
         End Using
+        Assert.Equal(2, CInt(numero))
         Assert.Equal(1, CInt(Consultar("SELECT COUNT(*) FROM Recibo")))
         Assert.Equal(1, CInt(Consultar("SELECT IdRecibo FROM Recibo")))
         End
