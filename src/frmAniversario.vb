@@ -733,11 +733,11 @@ Public Class frmAniversario
     End Sub
 
     Private Sub dgvAnivDia_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvAnivDia.CellContentClick
-        If e.ColumnIndex = 4 Then ' botaoSel
+        If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 Then ' botaoSel
             ' EditedFormattedValue already holds the state after this click. Value is not
             ' committed until the cell leaves edit mode, so it would still hold the old state.
             If Convert.ToBoolean(dgvAnivDia.Rows(e.RowIndex).Cells(4).EditedFormattedValue) Then
-                dgvAnivDia.Rows(e.RowIndex).Cells(4).Value = 0
+                dgvAnivDia.Rows(e.RowIndex).Cells(4).Value = True
                 btnEnviarEmail.Visible = True
             End If
 
@@ -757,12 +757,12 @@ Public Class frmAniversario
 
         End Try
 
-        If e.ColumnIndex = 4 Then ' botaoSel
+        If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 Then ' botaoSel
 
             If Convert.ToBoolean(dgvAnivMes.Rows(e.RowIndex).Cells(4).EditedFormattedValue) Then
                 ' Ticking a row shows the send button only when that row has a non-blank address.
                 If stremail.Length > 0 Then
-                    dgvAnivMes.Rows(e.RowIndex).Cells(4).Value = 0
+                    dgvAnivMes.Rows(e.RowIndex).Cells(4).Value = True
                     btnEnviarEmail.Visible = True
 
                 End If
@@ -886,12 +886,12 @@ Public Class frmAniversario
 
 
             Dim port As Integer = 587
-            Integer.TryParse(porta_smtp, port)
+            If Not Integer.TryParse(porta_smtp, port) Then port = 587
             smtpClient.Port = port
 
             smtpClient.EnableSsl = True
 
-            If dSetEmail.Tables(0).Rows(0).Item(6) Is Nothing = False Then
+            If Not IsDBNull(dSetEmail.Tables(0).Rows(0).Item(7)) Then
                 smtpClient.EnableSsl = Convert.ToBoolean(dSetEmail.Tables(0).Rows(0).Item(7))
             End If
 
@@ -1053,17 +1053,17 @@ Public Class frmAniversario
 
         Try
 
-            smtpClient.Credentials = New System.Net.NetworkCredential(emailDe, senha_smtp)
+            smtpClient.Credentials = New System.Net.NetworkCredential(usuario_smtp, senha_smtp)
             smtpClient.Host = servidor_smtp
 
 
             Dim port As Integer = 587
-            Integer.TryParse(porta_smtp, port)
+            If Not Integer.TryParse(porta_smtp, port) Then port = 587
             smtpClient.Port = port
 
             smtpClient.EnableSsl = True
 
-            If dSetEmail.Tables(0).Rows(0).Item(6) Is Nothing = False Then
+            If Not IsDBNull(dSetEmail.Tables(0).Rows(0).Item(7)) Then
                 smtpClient.EnableSsl = Convert.ToBoolean(dSetEmail.Tables(0).Rows(0).Item(7))
             End If
 
@@ -1084,6 +1084,8 @@ Public Class frmAniversario
             MsgBox("Erro ao enviar email." & vbCrLf & ex.Message, MsgBoxStyle.Information, "Erro...")
             Cursor.Current = Cursors.Default
         End Try
+        Msg.Dispose()
+        smtpClient.Dispose()
 
     End Function
 

@@ -45,8 +45,7 @@ Public Class frmEmailCliente
         Dim rw As Integer
         rw = 0
 
-        ' This extra row plus one per table row leaves the grid one row longer than the table, and
-        ' the last row never gets a name or email.
+        ' This first row is filled by the first table row; each later table row adds its own.
         dgvCliente.Rows.Add()
         dgvCliente.Rows(rw).Cells(0).ReadOnly = True
         dgvCliente.Rows(rw).Cells(0).Value = False
@@ -61,7 +60,7 @@ Public Class frmEmailCliente
 
         For r = 0 To dSetCliente.Tables(0).Rows.Count - 1
 
-            dgvCliente.Rows.Add()
+            If r > 0 Then dgvCliente.Rows.Add()
             dgvCliente.Rows(rw).Cells(0).ReadOnly = False
             dgvCliente.Rows(rw).Cells(1).Value = dSetCliente.Tables(0).Rows(r).Item(0).ToString
             dgvCliente.Rows(rw).Cells(1).ReadOnly = True
@@ -191,11 +190,11 @@ Public Class frmEmailCliente
         Catch ex As Exception
         End Try
 
-        If e.ColumnIndex = 0 Then
+        If e.ColumnIndex = 0 AndAlso e.RowIndex >= 0 Then
 
             If Convert.ToBoolean(dgvCliente.Rows(e.RowIndex).Cells(0).EditedFormattedValue) Then
                 If strEmail.Length > 0 Then
-                    dgvCliente.Rows(e.RowIndex).Cells(0).Value = 0
+                    dgvCliente.Rows(e.RowIndex).Cells(0).Value = True
                     btnEnviarEmail.Enabled = True
                 End If
             Else
@@ -329,18 +328,18 @@ Public Class frmEmailCliente
 
         Try
 
-            Client.Credentials = New System.Net.NetworkCredential(strEmailFrom, strsenha)
+            Client.Credentials = New System.Net.NetworkCredential(strEmailTo, strsenha)
             Client.Host = strsmtp
 
             Dim porta As Integer = 587
 
-            Integer.TryParse(strporta, porta)
+            If Not Integer.TryParse(strporta, porta) Then porta = 587
 
             Client.Port = porta
             Client.EnableSsl = True
 
 
-            If dSetEmail.Tables(0).Rows(0).Item(6) IsNot Nothing Then
+            If Not IsDBNull(dSetEmail.Tables(0).Rows(0).Item(7)) Then
                 ' A value in item 7 that cannot become a Boolean throws here and goes to the
                 ' Catch, so that message is not sent.
                 Client.EnableSsl = Convert.ToBoolean(dSetEmail.Tables(0).Rows(0).Item(7))
@@ -361,6 +360,8 @@ Public Class frmEmailCliente
             MsgBox("Erro ao enviar email." & vbNewLine & ex.Message, MsgBoxStyle.Information, "Erro...")
             Cursor.Current = Windows.Forms.Cursors.Default
         End Try
+        Message.Dispose()
+        Client.Dispose()
 
     End Function
 

@@ -462,7 +462,8 @@ Carregamentos: '======================================================
         boolfileBancoExists = fileinfo_Banco.Exists
         If boolfileBancoExists = True Then
             ' No pooling: under Mono, End hung at exit while the pool detached attachments older than 15 s.
-            sConnString = "User=SYSDBA;Password=masterkey;Datasource=localhost;Port=3050;Dialect=3;Charset=NONE;Role=;Connection lifetime=15;Pooling=false;MinPoolSize=0;MaxPoolSize=50;Packet Size=8192;ServerType=1;Database="
+            ' The account comes from the settings (App.config, next to the program as eRecibo.exe.config).
+            sConnString = "User=" & Configuration.ConfigurationManager.AppSettings("UsuarioBanco") & ";Password=" & Configuration.ConfigurationManager.AppSettings("SenhaBanco") & ";Datasource=localhost;Port=3050;Dialect=3;Charset=NONE;Role=;Connection lifetime=15;Pooling=false;MinPoolSize=0;MaxPoolSize=50;Packet Size=8192;ServerType=1;Database="
             ' The database path is appended after "Database=", with "/" as the separator before
             ' the file name.
             sConnString = sConnString + Application.StartupPath + "/erecibo.fdb"

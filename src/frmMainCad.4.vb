@@ -43,7 +43,7 @@ Partial Public Class frmMainCad
         txtDiaCadastro.Text = Convert.ToString(Format(dtBirth, "dd/MM/yyyy"))  'data cadastro
         dtBirth = System.Convert.ToDateTime("01/01/1000")
         DateTime.TryParse(dSetCliente.Tables(0).Rows(indexCmbNome)(8).ToString(), dtBirth)
-        If dtBirth = Convert.ToDateTime("01/01/1000") Then 'aniversario
+        If dtBirth <= Convert.ToDateTime("01/01/1000") Then 'aniversario
             txtAniversario.Text = ""
         Else
             txtAniversario.Text = System.Convert.ToString(Format(dtBirth, "dd/MM/yyyy"))

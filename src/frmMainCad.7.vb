@@ -27,7 +27,7 @@ Partial Public Class frmMainCad
         End If
         txtCpf.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
         Dim intCpf As Integer = Trim(txtCpf.Text).Length
-        ' ValidaCPF reads past the start of fewer than 2 digits, so an incomplete CPF is refused here.
+        ' An incomplete CPF is refused here, before ValidaCPF checks its digits.
         If rdCPF.Checked = True And intCpf > 0 Then
             If txtCpf.MaskCompleted = False Then
                 MsgBox("CPF inválido.", MsgBoxStyle.Critical, "CPF incorreto...")

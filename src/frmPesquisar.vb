@@ -41,13 +41,14 @@ Public Class frmPesquisar
 
     ''' <summary>
     ''' Clears the rows of the current table 0 before the fill, so a failed query leaves the grid
-    ''' empty rather than stale.
+    ''' empty rather than stale; the tables are then dropped, so the fill's table is table 0.
     ''' </summary>
     Private Sub PesquisarMovimentoPorValor(ByVal Valor As Double)
         dgvPesquisar.ReadOnly = False
 
         If dSetPesquisar.Tables.Count > 0 Then
             dSetPesquisar.Tables(0).Clear()
+            dSetPesquisar.Tables.Clear()
         End If
 
         'volta para o estado apenas de leitura...
@@ -65,12 +66,12 @@ Public Class frmPesquisar
             "IIf([NewMovimento.Pagamento]=0, ' '," & _
             "Format(NewMovimento.Pagamento, '###,##0.00'))  " & _
             "FROM Cliente INNER JOIN NewMovimento ON Cliente.CodCliente=NewMovimento.CodCliente    " & _
-            "WHERE(Compra = parValor Or Pagamento = parValor)" & _
+            "WHERE(Compra = @parValor Or Pagamento = @parValor)" & _
             "ORDER BY  nomeCliente, diaMovimento"
 
         Dim cmd As New FirebirdSql.Data.FirebirdClient.FbCommand(strSql, conexaoFB)
 
-        cmd.Parameters.Add("parCodCliente", FirebirdSql.Data.FirebirdClient.FbDbType.Double).Value = Valor
+        cmd.Parameters.Add("@parValor", FirebirdSql.Data.FirebirdClient.FbDbType.Double).Value = Valor
 
         Try
             ' The connection is opened only for the Fill. Finally closes it and restores the
@@ -115,9 +116,9 @@ Public Class frmPesquisar
     End Sub
 
     ''' <summary>
-    ''' Sizes and labels columns by position. The bound table needs at least 14 columns in the
-    ''' Cliente/fornecedor layout, or an index throws. Returns without changes when there is no
-    ''' table or no rows, so an empty result keeps the previous layout.
+    ''' Sizes and labels columns by position, for the 14 columns of the Cliente/fornecedor layout.
+    ''' Returns without changes when there is no table, no rows or fewer columns (a movement
+    ''' search), so an empty result keeps the previous layout.
     ''' </summary>
     Private Sub ConfigurarGrid()
         IncluirColunasBinarias(dgvPesquisar)
@@ -126,6 +127,9 @@ Public Class frmPesquisar
             Exit Sub
         End If
         If dSetPesquisar.Tables(0).Rows.Count <= 0 Then
+            Exit Sub
+        End If
+        If dSetPesquisar.Tables(0).Columns.Count < 14 Then
             Exit Sub
         End If
 
@@ -223,6 +227,7 @@ Public Class frmPesquisar
 
         If dSetPesquisar.Tables.Count > 0 Then
             dSetPesquisar.Tables(0).Clear()
+            dSetPesquisar.Tables.Clear()
         End If
 
         'volta para o estado apenas de leitura...
@@ -240,7 +245,7 @@ Public Class frmPesquisar
             "IIf([NewMovimento.Pagamento]=0, ' '," & _
             "Format(NewMovimento.Pagamento, '###,##0.00'))  " & _
             "FROM Cliente INNER JOIN NewMovimento ON Cliente.CodCliente=NewMovimento.CodCliente    " & _
-            "WHERE DiaMovimento = parDia " & _
+            "WHERE DiaMovimento = @parDia " & _
             "ORDER BY nomeCliente, diaMovimento"
 
         Dim cmd As New FirebirdSql.Data.FirebirdClient.FbCommand(strSql, conexaoFB)
@@ -434,8 +439,8 @@ Public Class frmPesquisar
     End Sub
 
     ''' <summary>
-    ''' Re-runs ConfigurarGrid so widths follow the form size. Any exception, such as a bound table
-    ''' with fewer than 14 columns, is discarded, so resizing never shows an error.
+    ''' Re-runs ConfigurarGrid so widths follow the form size. Any exception is discarded, so
+    ''' resizing never shows an error.
     ''' </summary>
     Private Sub frmPesquisar_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Try

@@ -274,7 +274,7 @@ Public Class frmRecibo
                 Case Else
                     temp6 = number Mod 1000000000
                     If temp6 = 0 Then
-                        Return InteiroPorExtenso(CInt(number) \ 1000000000) & " Bilhões"
+                        Return InteiroPorExtenso(CInt(number) \ 1000000000) & "Bilhões "
                     ElseIf temp6 <= 100 Then
                         Return InteiroPorExtenso(CInt(number) \ 1000000000) & "Bilhões e " _
                                & InteiroPorExtenso(number Mod 1000000000)
@@ -415,7 +415,7 @@ Public Class frmRecibo
         End Select
     End Sub
     Private Sub txtDesconto_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
-            Handles txtValor.TextChanged
+            Handles txtValor.TextChanged, txtDesconto.TextChanged
         Calcular_Desconto_Total()
     End Sub
     ''' <summary>
@@ -808,6 +808,10 @@ Public Class frmRecibo
         e.Graphics.DrawString("Total Geral..:", DefaultFont, Brushes.Black, rtFase, stringFormat)
         rtTotalGeral = New RectangleF(rectPosX + MarginX, rctY, rectWidthDest, defaultLineHeight)
         e.Graphics.DrawString(strValor, DefaultFont, Brushes.Black, rtTotalGeral, stringFormat)
+        OpeningSymbol.Dispose()
+        DefaultFont.Dispose()
+        HeadingFont.Dispose()
+        Pen1.Dispose()
     End Sub
     Private Sub rdVenda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
             Handles rdVenda.Click, rdPagamento.Click, rdAvulso.Click
@@ -1182,13 +1186,13 @@ Public Class frmRecibo
     ''' </summary>
     Public Function SalvarItemSelecionado(ByVal IdItem As Long, ByVal nome As String, ByVal valor As String) As Boolean
         Dim strSQL As String
-        strSQL = "UPDATE item SET NomeItem = parNomeItem, " _
-                 & " ValorItem = parValorItem" _
-                 & " WHERE IdItem=parIdItem"
+        strSQL = "UPDATE item SET NomeItem = @parNomeItem, " _
+                 & " ValorItem = @parValorItem" _
+                 & " WHERE IdItem=@parIdItem"
         Dim sqlComm As New FirebirdSql.Data.FirebirdClient.FbCommand(strSQL, conexaoFB)
         sqlComm.Parameters.Add("parNomeItem", FirebirdSql.Data.FirebirdClient.FbDbType.VarChar, 45).Value = nome
         sqlComm.Parameters.Add("parValorItem", FirebirdSql.Data.FirebirdClient.FbDbType.Double).Value = CDbl(valor)
-        sqlComm.Parameters.Add("parIdItem", FirebirdSql.Data.FirebirdClient.FbDbType.Numeric).Value = intIdItem
+        sqlComm.Parameters.Add("parIdItem", FirebirdSql.Data.FirebirdClient.FbDbType.Numeric).Value = IdItem
         Try
             conexaoFB.Open()
             Dim retorno As Integer = sqlComm.ExecuteNonQuery

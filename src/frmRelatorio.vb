@@ -520,6 +520,7 @@ Public Class frmRelatorio
             ' Closing in Finally leaves the shared connection closed whether Fill succeeded or
             ' failed.
             conexaoFB.Close()
+            Cmd.Dispose()
         End Try
 
         If dSetReciboReport.Tables(0).Rows.Count = 0 Then
@@ -582,6 +583,7 @@ Public Class frmRelatorio
         Finally
 
             conexaoFB.Close()
+            Cmd.Dispose()
 
         End Try
 
@@ -904,17 +906,18 @@ Public Class frmRelatorio
         strRecibo = strRecibo & " a importância de R$-" & reciboValor &
          " (" & Valor_Extenso & ") " & " referente ao descrito a seguir: "
 
-        ' The cast needs a byte array. A receipt whose stored text is DBNull fails here.
-        Dim anexo As Byte() = CType(dgvRecibo.Rows(intRow).Cells(7).Value, Byte())
+        ' A receipt whose stored text is DBNull has no bytes, and its text stays empty.
+        Dim anexo As Byte() = TryCast(dgvRecibo.Rows(intRow).Cells(7).Value, Byte())
 
         'The stored text is RTF, so a RichTextBox is used to extract the plain text.
 
         Dim adt As RichTextBox = New RichTextBox
         ' The bytes are decoded as ASCII, so only 7-bit text survives; RTF carries accented
         ' letters as escapes.
-        adt.Rtf = System.Text.Encoding.ASCII.GetString(anexo)
+        If anexo IsNot Nothing Then adt.Rtf = System.Text.Encoding.ASCII.GetString(anexo)
 
         strRecibo = strRecibo & vbCrLf & vbCrLf & adt.Text
+        adt.Dispose()
 
         ' From here on, arrRecibo(0) is the full receipt text that the report prints as
         ' parCliente.

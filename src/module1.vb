@@ -454,6 +454,10 @@ Module Module1
 
         mskTexto.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
         strCPF = Trim(mskTexto.Text)
+        If strCPF.Length < 11 Then
+            MsgBox("CPF inválido.", MsgBoxStyle.Critical, "CPF incorreto...")
+            Return False
+        End If
 
         intSum = 0
         intMult = 9
@@ -560,7 +564,7 @@ Module Module1
 
         modItem.Parameters.Add("@parNomeItem", FbDbType.VarChar, 45).Value = nome
         modItem.Parameters.Add("@parValorItem", FbDbType.Double).Value = CDbl(valor)
-        modItem.Parameters.Add("@parIdItem", FbDbType.Numeric).Value = intIdItem
+        modItem.Parameters.Add("@parIdItem", FbDbType.Numeric).Value = IdItem
         Try
             conexaoFB.Open()
             Dim intRecordsAffected As Integer = modItem.ExecuteNonQuery
@@ -1597,7 +1601,7 @@ Module Module1
         End If
         Try
             ' Initialize stream with the destination filepath and write the bytes.
-            Dim fs As New FileStream(FilePath, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim fs As New FileStream(FilePath, FileMode.Create, FileAccess.Write)
             Dim writer As New BinaryWriter(fs)
             writer.Write(ImageData)
             writer.Flush()
@@ -1653,6 +1657,7 @@ Module Module1
             objAdaptador.Fill(dSetRecibo, "Recibos")
             Exit Sub
         Catch Ex As Exception
+            MsgBox("ERRO ao acessar o banco de dados." & vbCrLf & Ex.Message & vbCrLf & "-Preencher_dSetRecibo-", MsgBoxStyle.Critical, "ERRO...")
             Exit Sub
         Finally
             conexaoFB.Close()

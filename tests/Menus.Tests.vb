@@ -51,6 +51,83 @@ Public Class ServidorSmtp
 
 End Class
 
+''' <summary>
+''' An SMTP server of the test's own on 127.0.0.1 that offers AUTH LOGIN without TLS (aiosmtpd does not) and
+''' refuses STARTTLS. Usuario is the login it was given, Texto every line it read.
+''' </summary>
+Public Class ServidorComLogin
+    Implements IDisposable
+
+    Public Usuario As String
+    Private ReadOnly linhas As New Text.StringBuilder
+    Private ReadOnly escuta As TcpListener
+
+    Public Sub New(porta As Integer)
+        escuta = New TcpListener(IPAddress.Loopback, porta)
+        escuta.Start()
+        Dim t As New Threading.Thread(AddressOf Atender) With {.IsBackground = True}
+        t.Start()
+    End Sub
+
+    Public ReadOnly Property Texto As String
+        Get
+            SyncLock linhas
+                Return linhas.ToString()
+            End SyncLock
+        End Get
+    End Property
+
+    Private Sub Atender()
+        Do
+            Dim cliente As TcpClient
+            Try
+                cliente = escuta.AcceptTcpClient()
+            Catch ex As Exception
+                Return
+            End Try
+            Try
+                Using r As New StreamReader(cliente.GetStream()), w As New StreamWriter(cliente.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
+                    w.WriteLine("220 teste")
+                    Dim linha = r.ReadLine(), dados = False
+                    While linha IsNot Nothing
+                        SyncLock linhas
+                            linhas.AppendLine(linha)
+                        End SyncLock
+                        Dim partes = linha.Split(" "c)
+                        If dados Then
+                            If linha = "." Then w.WriteLine("250 ok") : dados = False
+                        ElseIf partes(0).ToUpper() = "EHLO" Then
+                            w.WriteLine("250-teste") : w.WriteLine("250 AUTH LOGIN")
+                        ElseIf linha.ToUpper().StartsWith("AUTH LOGIN") Then
+                            ' The user comes on the same line or after the server's prompt.
+                            If partes.Length < 3 Then w.WriteLine("334 VXNlcm5hbWU6")
+                            Usuario = Text.Encoding.UTF8.GetString(Convert.FromBase64String(If(partes.Length < 3, r.ReadLine(), partes(2))))
+                            w.WriteLine("334 UGFzc3dvcmQ6") : r.ReadLine() : w.WriteLine("235 ok")
+                        ElseIf linha = "STARTTLS" Then
+                            w.WriteLine("454 sem TLS")
+                        ElseIf linha = "DATA" Then
+                            w.WriteLine("354 dados") : dados = True
+                        ElseIf linha = "QUIT" Then
+                            w.WriteLine("221 fim") : Exit While
+                        Else
+                            w.WriteLine("250 ok")
+                        End If
+                        linha = r.ReadLine()
+                    End While
+                End Using
+            Catch ex As IOException
+            Finally
+                cliente.Close()
+            End Try
+        Loop
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        escuta.Stop()
+    End Sub
+
+End Class
+
 Public Class MenusTests
     Implements IDisposable
 
@@ -171,6 +248,36 @@ Public Class MenusTests
     End Sub
 
     <Fact>
+    Public Sub Email_clientes_entra_com_o_usuario_na_porta_padrao_e_SSL_vazio_pede_TLS()
+        ' The login is the server row's Nome, not the sender address; a Porta that is no number gives 587.
+        Consultar("INSERT INTO Email (OwnerNome, OwnerEmail, Nome, Senha, Servidor, Porta, SSL) VALUES ('Loja', 'loja@exemplo.com.br', 'login-loja', 'segredo', '127.0.0.1', 'smtp', FALSE)")
+        GravarCliente("Ana", "ana@exemplo.com.br", #3/1/1990#)
+        Using smtp As New ServidorComLogin(587)
+            Dim frm = AbrirPrograma(New Dialogos())
+            Dim enviar = New Action(Of Form)(Sub(f)
+                                                 Dim e = CType(f, eRecibo.frmEmailCliente)
+                                                 Clicar(e.dgvCliente, 0, 0)
+                                                 e.btnEnviarEmail.PerformClick()
+                                                 f.Close()
+                                             End Sub)
+            Using d As New Dialogos(enviar)
+                frm.emailCliente.PerformClick()
+                Assert.StartsWith("Enviados...", d.Texto)
+            End Using
+            Assert.Equal("login-loja", smtp.Usuario)
+            Assert.Contains("RCPT TO:<ana@exemplo.com.br>", smtp.Texto)
+            ' SSL left empty keeps SSL on: the server is asked for STARTTLS and refuses it.
+            Consultar("UPDATE Email SET SSL = NULL")
+            eRecibo.Module1.Preencher_dSetEmail()
+            Using d As New Dialogos(enviar)
+                frm.emailCliente.PerformClick()
+                Assert.StartsWith("Erro...: Erro ao enviar email.", d.Texto)
+            End Using
+            Assert.Contains("STARTTLS", smtp.Texto)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Email_clientes_sem_endereco_valido_e_pulado()
         Using smtp As New ServidorSmtp
             GravarEmail(smtp.Porta)
@@ -222,6 +329,21 @@ Public Class MenusTests
             Assert.Contains("To: ana@exemplo.com.br", texto)
             Assert.Contains("Subject: Feliz aniversario", texto)
             Assert.Contains("Parabens, Ana!", texto)
+        End Using
+        ' The login is the server row's Nome, and a Porta that is no number gives 587.
+        Consultar("UPDATE Email SET Nome = 'login-loja', Porta = 'smtp'")
+        eRecibo.Module1.Preencher_dSetEmail()
+        Using smtp As New ServidorComLogin(587)
+            Using d As New Dialogos(New Action(Of Form)(Sub(f)
+                                                            Dim a = CType(f, eRecibo.frmAniversario)
+                                                            Clicar(a.dgvAnivMes, (From r As DataGridViewRow In a.dgvAnivMes.Rows Where CStr(r.Cells(1).Value) = "Ana").First().Index, 4)
+                                                            a.btnEnviarEmail.PerformClick()
+                                                            f.Close()
+                                                        End Sub))
+                eRecibo.My.MyProject.Forms.frmMainCad.emailAniversariante.PerformClick()
+                Assert.StartsWith("Enviados...: Email's enviados!", d.Texto)
+            End Using
+            Assert.Equal("login-loja", smtp.Usuario)
         End Using
     End Sub
 

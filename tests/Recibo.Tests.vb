@@ -129,17 +129,22 @@ Public Class ReciboTests
     Public Sub Listar_por_periodo_e_Relatorios_listam_e_reimprimem()
         Recibo(1, "2024-03-10", "50", "Conserto de mesa.")
         Recibo(2, "2024-05-20", "1234.56", "Venda de cadeiras.")
+        ' A receipt with no stored text still opens, with an empty description.
+        Consultar("INSERT INTO Recibo (IdCliente, NumRecibo, DiaRecibo, ValorRecibo, RecPag, Local) VALUES (1, 3, '2024-07-01', 70, 'T', 'Recife')")
         Dim frm = Abrir()
         frm.txtDiaInicial.Text = "01/05/2024"
         frm.txtDiaFinal.Text = "31/05/2024"
         frm.btnReciboPorPeriodo.PerformClick()
         Assert.Equal(1, frm.dgvRecibo.Rows.Count)
         Assert.Equal(2, frm.dgvRecibo.Rows(0).Cells("NumRecibo").Value)
-        Dim todos, periodo As Integer, texto As String = Nothing
+        Dim todos, periodo As Integer, texto As String = Nothing, semTexto As String = Nothing
         Using d As New Dialogos(Acao(Sub(f)
                                          Dim rel = CType(f, eRecibo.frmRelatorio)
                                          rel.tstRecibo.PerformClick()
                                          todos = rel.dgvRecibo.Rows.Count
+                                         Dim linha = (From r As DataGridViewRow In rel.dgvRecibo.Rows Where CInt(r.Cells("NumRecibo").Value) = 3).First().Index
+                                         semTexto = If(Record.Exception(Sub() ClicarLinha(rel.dgvRecibo, linha))?.ToString(), Relatorio(rel))
+                                         rel.tstRecibo.PerformClick()
                                          rel.txtDiaInicial.Text = "01/05/2024"
                                          rel.txtDiaFinal.Text = "31/05/2024"
                                          rel.btnReciboPorPeriodo.PerformClick()
@@ -150,7 +155,8 @@ Public Class ReciboTests
                                      End Sub))
             frm.tstRelatorios.PerformClick()
         End Using
-        Assert.Equal(2, todos)
+        Assert.Equal(3, todos)
+        Assert.Contains("R$-70,00 (Setenta Reais) referente ao descrito a seguir:", Palavras(semTexto))
         Assert.Equal(1, periodo)
         Assert.Contains("Recebi de Fulano de Tal, 123.456.789-01 a importância de R$-1.234,56 (Mil, Duzentos e Trinta e Quatro Reais e Cinquenta e Seis Centavos) referente ao descrito a seguir:", Palavras(texto))
         Assert.Contains("Venda de cadeiras.", texto)
