@@ -485,7 +485,7 @@ Partial Public Class frmMainCad
     ''' <summary>
     ''' A minimized calendar is restored and kept on top. Otherwise it is only shown.
     ''' </summary>
-    Private Sub tstCalendario_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles mnuCalendarioX.Click
+    Private Sub mnuCalendarioX_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles mnuCalendarioX.Click
         frmCalend.Visible = True
         If frmCalend.WindowState = FormWindowState.Minimized Then
             frmCalend.WindowState = FormWindowState.Normal
@@ -495,7 +495,7 @@ Partial Public Class frmMainCad
         End If
     End Sub
 
-    Private Sub tstCalculadora_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles mnuCalculadoraX.Click
+    Private Sub mnuCalculadoraX_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles mnuCalculadoraX.Click
         Dim calc As Integer
         Try
             ' Shell throws if the file is missing. The fixed path assumes Windows is on C:.
@@ -580,7 +580,7 @@ Partial Public Class frmMainCad
         dSetConfig.Tables.Add(dTableConfig)
     End Sub
 
-    Private Sub btnNovoerecibo_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnNovoCadMax.Click
+    Private Sub btnNovoCadMax_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnNovoCadMax.Click
         Limpar_NovoCadastro()
         ' The maroon panel marks new-client mode. It is set after the clear.
         pnlCadastro.BackColor = Color.Maroon

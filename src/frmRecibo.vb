@@ -313,18 +313,17 @@ Public Class frmRecibo
         End If
     End Sub
     ''' <summary>
-    ''' Digits enter from the right, so a click always puts the caret at the end of the text. This
-    ''' handler is attached to txtValor.
+    ''' Digits enter from the right, so a click always puts the caret at the end of the text.
     ''' </summary>
-    Private Sub txtDesconto_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub txtValor_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles txtValor.Click
         ' Posicionar sempre após o ultimo digito do numero 
         CType(sender, TextBox).SelectionStart = CType(sender, TextBox).Text.Length + 1
     End Sub
-    Private Sub txtDesconto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
+    Private Sub txtValor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
         Handles txtValor.KeyDown
         ' Setting e.Handled in KeyDown does not stop the KeyPress that follows. nonNumberEntered
-        ' carries the decision over, and txtDesconto_KeyPress discards the key whenever it is set.
+        ' carries the decision over, and txtValor_KeyPress discards the key whenever it is set.
         nonNumberEntered = False
         Select Case e.KeyCode
             Case Keys.Enter
@@ -359,7 +358,7 @@ Public Class frmRecibo
         End Select
 
     End Sub
-    Private Sub txtDesconto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
+    Private Sub txtValor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
             Handles txtValor.KeyPress
         Dim str1, strSemDigitos As String
         Dim inputX As String
@@ -440,7 +439,7 @@ Public Class frmRecibo
         res = total - desconto
         lblTotal.Text = Format(res, "###,###,##0.00")
     End Sub
-    Private Sub txtClienteRec_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
+    Private Sub txtRecebiDe_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
             Handles txtRecebiDe.KeyPress
         Select Case AscW(e.KeyChar)
             Case Keys.Enter

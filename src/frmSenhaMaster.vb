@@ -98,7 +98,7 @@ Public Class frmSenhaMaster
         End Try
     End Function
 
-    Private Sub btnOk_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles btnSalvarInicial.KeyPress
+    Private Sub btnSalvarInicial_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles btnSalvarInicial.KeyPress
         Select Case e.KeyChar
             Case Chr(13)
                 btnSalvarInicial.PerformClick()
