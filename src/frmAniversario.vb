@@ -841,14 +841,14 @@ Public Class frmAniversario
 
         End If
 
-        Dim emailSMTP As String = String.Empty
+        Dim nomeDe As String = String.Empty
         Dim emailDe As String = String.Empty
         Dim usuario_smtp As String = String.Empty
         Dim senha_smtp As String = String.Empty
         Dim servidor_smtp As String = String.Empty
         Dim porta_smtp As String = String.Empty
 
-        If dSetEmail.Tables(0).Rows(0).Item(1) Is Nothing = False Then emailSMTP = dSetEmail.Tables(0).Rows(0).Item(1).ToString
+        If dSetEmail.Tables(0).Rows(0).Item(1) Is Nothing = False Then nomeDe = dSetEmail.Tables(0).Rows(0).Item(1).ToString
 
         If dSetEmail.Tables(0).Rows(0).Item(2) Is Nothing = False Then emailDe = dSetEmail.Tables(0).Rows(0).Item(2).ToString
 
@@ -1025,7 +1025,7 @@ Public Class frmAniversario
         ' Send is synchronous, so the form is blocked while it runs. The cursor is restored on
         ' both the success and failure paths.
         Cursor.Current = Cursors.WaitCursor
-        Dim emailSMTP As String = String.Empty
+        Dim nomeDe As String = String.Empty
 
         Dim emailDe As String = String.Empty
         Dim usuario_smtp As String = String.Empty
@@ -1035,7 +1035,7 @@ Public Class frmAniversario
 
         ' A null column arrives as DBNull, whose ToString is empty, so an unset field becomes an
         ' empty string.
-        If dSetEmail.Tables(0).Rows(0).Item(1) Is Nothing = False Then emailSMTP = dSetEmail.Tables(0).Rows(0).Item(1).ToString
+        If dSetEmail.Tables(0).Rows(0).Item(1) Is Nothing = False Then nomeDe = dSetEmail.Tables(0).Rows(0).Item(1).ToString
 
         If dSetEmail.Tables(0).Rows(0).Item(2) Is Nothing = False Then emailDe = dSetEmail.Tables(0).Rows(0).Item(2).ToString
 

@@ -183,13 +183,13 @@ Public Class frmEmail
         'Apagar dados existentes na Tabela
         'Inserir dados atualizados
 
-        Dim resultad0 As Boolean = DeleteEmail()
-        If resultad0 = False Then
+        Dim resultado As Boolean = DeleteEmail()
+        If resultado = False Then
             Return False
         End If
 
-        resultad0 = InsertEmail()
-        If resultad0 = False Then
+        resultado = InsertEmail()
+        If resultado = False Then
             Return False
         End If
 

@@ -294,7 +294,7 @@ Public Class frmEmailCliente
     ''' </summary>
     Private Function EnviarEmail(ByVal emailCliente As String) As Boolean
         Cursor.Current = Windows.Forms.Cursors.WaitCursor
-        Dim strEmailTo As String = String.Empty
+        Dim strUsuario As String = String.Empty
         Dim strEmailFrom As String = String.Empty
         Dim strnome As String = String.Empty
         Dim strsenha As String = String.Empty
@@ -310,7 +310,7 @@ Public Class frmEmailCliente
             strEmailFrom = dSetEmail.Tables(0).Rows(0).Item(2).ToString
         End If
         If dSetEmail.Tables(0).Rows(0).Item(3) IsNot Nothing Then
-            strEmailTo = dSetEmail.Tables(0).Rows(0).Item(3).ToString
+            strUsuario = dSetEmail.Tables(0).Rows(0).Item(3).ToString
         End If
         If dSetEmail.Tables(0).Rows(0).Item(4) IsNot Nothing Then
             strsenha = dSetEmail.Tables(0).Rows(0).Item(4).ToString
@@ -328,7 +328,7 @@ Public Class frmEmailCliente
 
         Try
 
-            Client.Credentials = New System.Net.NetworkCredential(strEmailTo, strsenha)
+            Client.Credentials = New System.Net.NetworkCredential(strUsuario, strsenha)
             Client.Host = strsmtp
 
             Dim porta As Integer = 587

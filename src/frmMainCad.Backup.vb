@@ -246,10 +246,10 @@ Partial Public Class frmMainCad
         Const extensao As String = ".fdb"
         Dim cont As Integer = 2
         Dim aux As Integer
-        Dim nomeTbackup As Integer = Trim(nomeBackup).Length 'informa o tamanho do nome
+        Dim tamanhoNomeBackup As Integer = Trim(nomeBackup).Length 'informa o tamanho do nome
         ' "_yyyy_MM_dd" is always 11 characters because the day and month are zero-padded. For
         ' "erecibo" (7) this gives 18, the length of a name that has no number yet.
-        nomeTbackup = nomeTbackup + 11 'acrescenta o tamanho de "_Ano_Mês_Dia"
+        tamanhoNomeBackup = tamanhoNomeBackup + 11 'acrescenta o tamanho de "_Ano_Mês_Dia"
         Dim matcher As String = ""
         Dim c As String
         Dim c1 As String
@@ -277,33 +277,33 @@ Partial Public Class frmMainCad
         While controleLoop = 5 'Loop inicial para começar sem número e passar por todas as possibilidades idependente de quantos números forem.
             If File.Exists(caminhoComNumeroMaisExt) Then '-------------------existe-------------------------
                 'existe e tem número
-                If dataAtual.Length = nomeTbackup Then
+                If dataAtual.Length = tamanhoNomeBackup Then
                     'o nome da data não tem número nem ponto
                     dataAtual = dataAtual & "(" & cont & ")"
                     ' Base length 18 means no suffix yet: "erecibo_yyyy_MM_dd" becomes
                     ' "erecibo_yyyy_MM_dd(2)".
                     caminhoComNumeroMaisExt = Path.Combine(diretorioOriginal, dataAtual & extensao)
-                ElseIf dataAtual.Length = nomeTbackup + 3 Then
+                ElseIf dataAtual.Length = tamanhoNomeBackup + 3 Then
                     'tem número e parêntesis, captura o número e soma-o com mais 1
-                    matcher = dataAtual.Substring(nomeTbackup + 1, 1) 'captura o número
+                    matcher = dataAtual.Substring(tamanhoNomeBackup + 1, 1) 'captura o número
                     ' Length base+3 means a single digit in parentheses. The digit sits at index
                     ' base+1, right after "(". For example "(2)" becomes "(3)".
                     cont = Convert.ToInt32(matcher) 'transforma em inteiro
                     cont = cont + 1 'soma o instanciovo com mais um
                     ' The name is rebuilt from the fixed-length base, so the old suffix is dropped
                     ' rather than stacked.
-                    dataAtual = dataAtual.Substring(0, nomeTbackup) & "(" & cont & ")"
+                    dataAtual = dataAtual.Substring(0, tamanhoNomeBackup) & "(" & cont & ")"
                     '1a parte + ( + cont
                     caminhoComNumeroMaisExt = Path.Combine(diretorioOriginal, dataAtual & extensao)
                 Else
                     'nome superior a 4 digitos
                     'pega o numero entre os parêntesis e soma 1, para formar o novo numero de backup
-                    c = dataAtual.Substring(nomeTbackup + 1, dataAtual.Length - 2 - nomeTbackup)
+                    c = dataAtual.Substring(tamanhoNomeBackup + 1, dataAtual.Length - 2 - tamanhoNomeBackup)
                     ' Two or more digits: the text between "(" and ")" has length Length-2-base.
                     ' For "(10)", 22-2-18 = 2 characters, "10", so the next name gets "(11)".
                     cont = Convert.ToInt32(c) 'transforma em inteiro
                     cont = cont + 1 'soma o instanciovo com mais um
-                    dataAtual = dataAtual.Substring(0, nomeTbackup) & "(" & cont & ")"
+                    dataAtual = dataAtual.Substring(0, tamanhoNomeBackup) & "(" & cont & ")"
                     caminhoComNumeroMaisExt = Path.Combine(diretorioOriginal, dataAtual & extensao)
                 End If
             Else '-------------------foi criado, não existe mais------------------
@@ -335,7 +335,7 @@ Partial Public Class frmMainCad
         Dim restauracaoEfetuada As Boolean = False
         Dim dir As String
         Dim dirOriginal As String = Application.StartupPath
-        Dim diretorio As String
+        Dim caminhoBanco As String
         Dim nomeOriginalBanco As String = String.Empty 'registra o arquivo de backup
         Dim localOriginalBanco As String 'localOriginal do banco
         Dim caminhoBackup As String 'diretório de destino
@@ -385,11 +385,11 @@ Partial Public Class frmMainCad
         End While
         'Copiando o arquivo
         'caminho incluindo o nome do arquivo de origem:
-        diretorio = dirOriginal & "\erecibo.fdb"
+        caminhoBanco = dirOriginal & "\erecibo.fdb"
         caminhoBackup = nomeBackup 'caminho do backup incluindo o novo nomeBakcup:
         Try
             ' Overwrite is True: the live database file is replaced.
-            My.Computer.FileSystem.CopyFile(caminhoBackup, diretorio, True)
+            My.Computer.FileSystem.CopyFile(caminhoBackup, caminhoBanco, True)
         Catch ex As Exception 'Erro ao copiar o arquivo
             MsgBox("Usuário sem permissão para efetuar procedimento." & vbNewLine & "O sistema retornou: -RestaurarBancoDeDados- " & ex.Message,
                    MsgBoxStyle.Information, "ERRO...")
@@ -413,7 +413,7 @@ Partial Public Class frmMainCad
         Dim restauracaoEfetuada As Boolean = False
         Dim dir As String
         Dim dirOriginal As String = Application.StartupPath
-        Dim diretorio As String
+        Dim caminhoBanco As String
         Dim nomeOriginalBanco As String = String.Empty 'registra o arquivo de backup
         Dim localOriginalBanco As String 'localOriginal do banco
         Dim caminhoBackup As String 'diretório de destino
@@ -458,10 +458,10 @@ Partial Public Class frmMainCad
         End While
         'Copiando o arquivo
         'caminho incluindo o nome do arquivo de origem:
-        diretorio = dirOriginal & "\erecibo.accdb"
+        caminhoBanco = dirOriginal & "\erecibo.accdb"
         caminhoBackup = nomeBackup 'caminho do backup incluindo o novo nomeBakcup:
         Try
-            My.Computer.FileSystem.CopyFile(caminhoBackup, diretorio, True)
+            My.Computer.FileSystem.CopyFile(caminhoBackup, caminhoBanco, True)
         Catch ex As Exception 'Erro ao copiar o arquivo
             MsgBox("Usuário sem permissão para efetuar procedimento." & vbNewLine & "O sistema retornou: -RestaurarBancoDeDados- " & ex.Message,
                    MsgBoxStyle.Information, "ERRO...")
@@ -569,10 +569,10 @@ Partial Public Class frmMainCad
         'Cria Datatable para abrigar xml ereciboConfig
         Dim dTableConfig As DataTable = New DataTable("tableConfig")
         With dTableConfig
-            Dim idx As DataColumn = .Columns.Add("xOrigem", Type.GetType("System.String"))
-            Dim nome As DataColumn = .Columns.Add("yOrigem", Type.GetType("System.String"))
-            Dim cidade As DataColumn = .Columns.Add("wSize", Type.GetType("System.String"))
-            Dim estado As DataColumn = .Columns.Add("hSize", Type.GetType("System.String"))
+            Dim colXOrigem As DataColumn = .Columns.Add("xOrigem", Type.GetType("System.String"))
+            Dim colYOrigem As DataColumn = .Columns.Add("yOrigem", Type.GetType("System.String"))
+            Dim colWSize As DataColumn = .Columns.Add("wSize", Type.GetType("System.String"))
+            Dim colHSize As DataColumn = .Columns.Add("hSize", Type.GetType("System.String"))
             '-----------------
             Dim RowXml As DataRow = .NewRow 'mantém as informações do xml
             .Rows.Add(RowXml)

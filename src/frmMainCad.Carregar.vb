@@ -694,16 +694,16 @@ Carregamentos: '======================================================
 
         txtTelefone.Text = Trim(dSetCF.Tables(0).Rows(indexCmbNome).Item(6).ToString)
 
-        Dim datHoje As Date = System.Convert.ToDateTime("01/01/1000")
-        DateTime.TryParse(dSetCF.Tables(0).Rows(indexCmbNome).Item(7).ToString, datHoje)
-        txtDiaCadastro.Text = Convert.ToString(Format(datHoje, "dd/MM/yyyy"))
-        datHoje = System.Convert.ToDateTime("01/01/1000")
-        DateTime.TryParse(dSetCF.Tables(0).Rows(indexCmbNome).Item(8).ToString, datHoje)
+        Dim datLida As Date = System.Convert.ToDateTime("01/01/1000")
+        DateTime.TryParse(dSetCF.Tables(0).Rows(indexCmbNome).Item(7).ToString, datLida)
+        txtDiaCadastro.Text = Convert.ToString(Format(datLida, "dd/MM/yyyy"))
+        datLida = System.Convert.ToDateTime("01/01/1000")
+        DateTime.TryParse(dSetCF.Tables(0).Rows(indexCmbNome).Item(8).ToString, datLida)
         ' A null birthday fails TryParse, which leaves Date.MinValue, not 01/01/1000.
-        If datHoje <= System.Convert.ToDateTime("01/01/1000") Then
+        If datLida <= System.Convert.ToDateTime("01/01/1000") Then
             txtAniversario.Text = ""
         Else
-            txtAniversario.Text = Convert.ToString(Format(datHoje, "dd/MM/yyyy"))
+            txtAniversario.Text = Convert.ToString(Format(datLida, "dd/MM/yyyy"))
         End If
 
         txtComentario.Text = Trim(dSetCF.Tables(0).Rows(indexCmbNome).Item(9).ToString)

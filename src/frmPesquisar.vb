@@ -1175,17 +1175,17 @@ Public Class frmPesquisar
     ''' </summary>
     Private Sub Substituir_CliFor()
 
-        Dim objConta As Integer
+        Dim intLinha As Integer
         Dim conta As Integer = dSetClienteFornecedor.Tables(0).Rows.Count
-        For objConta = 0 To conta - 1
+        For intLinha = 0 To conta - 1
 
             ' A row whose column 13 cannot be read or written keeps its value, and the loop moves
             ' on.
             Try
-                If dSetClienteFornecedor.Tables(0).Rows(objConta).Item(13).ToString = "F" Then
-                    dSetClienteFornecedor.Tables(0).Rows(objConta).Item(13) = "FORNECEDOR"
+                If dSetClienteFornecedor.Tables(0).Rows(intLinha).Item(13).ToString = "F" Then
+                    dSetClienteFornecedor.Tables(0).Rows(intLinha).Item(13) = "FORNECEDOR"
                 Else
-                    dSetClienteFornecedor.Tables(0).Rows(objConta).Item(13) = ""
+                    dSetClienteFornecedor.Tables(0).Rows(intLinha).Item(13) = ""
                 End If
             Catch ex As Exception
 

@@ -1212,7 +1212,7 @@ Public Class frmRecibo
     End Function
     Public Sub Preencher_ReciboSelecionado(ByVal idReciboX As Integer)
         Dim rtBytes As Byte()
-        Dim dtValue As Decimal
+        Dim decValor As Decimal
         Dim dtDia As Date
         Dim index, tmp_idRecibo As Integer
         Dim tipo_VP As Char
@@ -1232,8 +1232,8 @@ Public Class frmRecibo
         intNumRecibo = Convert.ToInt32(dSetRecibo.Tables(0).Rows(index).Item(2))
         lblNumRecibo.Text = intNumRecibo.ToString
         Date.TryParse(dSetRecibo.Tables(0).Rows(index).Item(3).ToString, dtDia)
-        dtValue = 0
-        dtValue = Convert.ToDecimal(dSetRecibo.Tables(0).Rows(index).Item(4))
+        decValor = 0
+        decValor = Convert.ToDecimal(dSetRecibo.Tables(0).Rows(index).Item(4))
         tipo_VP = Convert.ToChar((dSetRecibo.Tables(0).Rows(index).Item(5)))
         rtBytes = CType(dSetRecibo.Tables(0).Rows(index).Item(6), Byte())
         ' RTF bytes are decoded as ASCII, the same encoding SalvarNovoRecibo and
@@ -1260,7 +1260,7 @@ Public Class frmRecibo
         End If
         txtLocal.Text = Trim(local_VP)
         txtDia.Text = Format(dtDia, "dd/MM/yyyy")
-        txtValor.Text = Format(dtValue, "###,###,##0.00")
+        txtValor.Text = Format(decValor, "###,###,##0.00")
         btnImpNormal.Enabled = True
         btnNovo.Enabled = True
         btnExcluir.Enabled = True

@@ -594,14 +594,14 @@ Public Class frmRelatorio
         End If
 
         'Verifica se Cliente ou Fornecedor
-        Dim MaybeCliente As String
+        Dim RecPag As String
 
         For intX As Integer = 0 To dSetReciboReport.Tables(0).Rows.Count - 1
-            MaybeCliente = String.Empty
+            RecPag = String.Empty
 
             Try
-                MaybeCliente = dSetReciboReport.Tables(0).Rows(intX)(6).ToString
-                If MaybeCliente = "F" Then
+                RecPag = dSetReciboReport.Tables(0).Rows(intX)(6).ToString
+                If RecPag = "F" Then
                     dSetReciboReport.Tables(0).Rows(intX)(6) = "Fornecedor"
                 Else
                     dSetReciboReport.Tables(0).Rows(intX)(6) = ""
@@ -911,13 +911,13 @@ Public Class frmRelatorio
 
         'The stored text is RTF, so a RichTextBox is used to extract the plain text.
 
-        Dim adt As RichTextBox = New RichTextBox
+        Dim rchTexto As RichTextBox = New RichTextBox
         ' The bytes are decoded as ASCII, so only 7-bit text survives; RTF carries accented
         ' letters as escapes.
-        If anexo IsNot Nothing Then adt.Rtf = System.Text.Encoding.ASCII.GetString(anexo)
+        If anexo IsNot Nothing Then rchTexto.Rtf = System.Text.Encoding.ASCII.GetString(anexo)
 
-        strRecibo = strRecibo & vbCrLf & vbCrLf & adt.Text
-        adt.Dispose()
+        strRecibo = strRecibo & vbCrLf & vbCrLf & rchTexto.Text
+        rchTexto.Dispose()
 
         ' From here on, arrRecibo(0) is the full receipt text that the report prints as
         ' parCliente.

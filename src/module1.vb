@@ -1466,11 +1466,11 @@ Module Module1
         Try
             conexaoFB.Open()
             'Ultima linha 
-            Dim intNumRecibo = objCommand.ExecuteScalar()
-            If intNumRecibo Is DBNull.Value Then
+            Dim objNumRecibo = objCommand.ExecuteScalar()
+            If objNumRecibo Is DBNull.Value Then
                 Return 0
             Else
-                intRS = Convert.ToInt32(intNumRecibo)
+                intRS = Convert.ToInt32(objNumRecibo)
                 Return intRS
             End If
         Catch Ex As Exception
