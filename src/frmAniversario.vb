@@ -261,7 +261,7 @@ Public Class frmAniversario
 
         ' arrNomeMes is indexed from zero, so mesX must be 1 to 12. For example, mesX = 1 reads
         ' arrNomeMes(0).
-        dgvAnivMes.Rows(R).Cells(0).Value = (arrNomeMes(mesX - 1).ToString & "/" & If(mesX < DateAndTime.Now.Month, DateAndTime.Now.Year + 1, DateAndTime.Now.Year))
+        dgvAnivMes.Rows(R).Cells(0).Value = (arrNomeMes(mesX - 1) & "/" & If(mesX < DateAndTime.Now.Month, DateAndTime.Now.Year + 1, DateAndTime.Now.Year))
 
         With dgvAnivMes.DefaultCellStyle
             .Font = New Font("", 13, FontStyle.Bold)
@@ -339,7 +339,7 @@ Public Class frmAniversario
         dgvAnivMes.Rows(linhaGrid).Cells(0).Style.Font = New Font("", 13, FontStyle.Bold)
         dgvAnivMes.Rows(linhaGrid).Cells(0).Style.ForeColor = Color.DarkRed
 
-        dgvAnivMes.Rows(linhaGrid).Cells(0).Value = (arrNomeMes(DateAndTime.Now.Month - 1).ToString & "/" & DateAndTime.Now.Year)
+        dgvAnivMes.Rows(linhaGrid).Cells(0).Value = (arrNomeMes(DateAndTime.Now.Month - 1) & "/" & DateAndTime.Now.Year)
 
         With dgvAnivMes.DefaultCellStyle
             .Font = New Font("", 13, FontStyle.Bold)

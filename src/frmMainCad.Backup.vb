@@ -40,13 +40,13 @@ Partial Public Class frmMainCad
         txtTelefone.Text = Trim(dSetCliente.Tables(0).Rows(indexCmbNome)(6).ToString()) 'telefone
         dtBirth = System.Convert.ToDateTime("01/01/1000")
         DateTime.TryParse(dSetCliente.Tables(0).Rows(indexCmbNome)(7).ToString(), dtBirth)
-        txtDiaCadastro.Text = Convert.ToString(Format(dtBirth, "dd/MM/yyyy"))  'data cadastro
+        txtDiaCadastro.Text = Format(dtBirth, "dd/MM/yyyy")  'data cadastro
         dtBirth = System.Convert.ToDateTime("01/01/1000")
         DateTime.TryParse(dSetCliente.Tables(0).Rows(indexCmbNome)(8).ToString(), dtBirth)
         If dtBirth <= Convert.ToDateTime("01/01/1000") Then 'aniversario
             txtAniversario.Text = ""
         Else
-            txtAniversario.Text = System.Convert.ToString(Format(dtBirth, "dd/MM/yyyy"))
+            txtAniversario.Text = Format(dtBirth, "dd/MM/yyyy")
         End If
         txtComentario.Text = Trim(dSetCliente.Tables(0).Rows(indexCmbNome)(9).ToString()) 'comentário
         txtEmail.Text = Trim(dSetCliente.Tables(0).Rows(indexCmbNome)(10).ToString()) 'email
@@ -91,7 +91,6 @@ Partial Public Class frmMainCad
         'voltei a usar o sistema do post acima, pois IDbDataParameter objDataParameter não funcionava para o manipulador
         '.AddWithValue (adicionando FormImagemLimpa(), que não exibia imagem
         'voltei a usar imagens no formato long binary
-        mstream = New System.IO.MemoryStream
         mstream = ConvertBytesToMemoryStream(bArray)
         ' With no usable photo bytes the method stops here and the picture box stays empty.
         If mstream Is Nothing Then

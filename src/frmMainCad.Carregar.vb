@@ -696,14 +696,14 @@ Carregamentos: '======================================================
 
         Dim datLida As Date = System.Convert.ToDateTime("01/01/1000")
         DateTime.TryParse(dSetCF.Tables(0).Rows(indexCmbNome).Item(7).ToString, datLida)
-        txtDiaCadastro.Text = Convert.ToString(Format(datLida, "dd/MM/yyyy"))
+        txtDiaCadastro.Text = Format(datLida, "dd/MM/yyyy")
         datLida = System.Convert.ToDateTime("01/01/1000")
         DateTime.TryParse(dSetCF.Tables(0).Rows(indexCmbNome).Item(8).ToString, datLida)
         ' A null birthday fails TryParse, which leaves Date.MinValue, not 01/01/1000.
         If datLida <= System.Convert.ToDateTime("01/01/1000") Then
             txtAniversario.Text = ""
         Else
-            txtAniversario.Text = Convert.ToString(Format(datLida, "dd/MM/yyyy"))
+            txtAniversario.Text = Format(datLida, "dd/MM/yyyy")
         End If
 
         txtComentario.Text = Trim(dSetCF.Tables(0).Rows(indexCmbNome).Item(9).ToString)
@@ -746,8 +746,7 @@ Carregamentos: '======================================================
             arrFoto = CType(dSetCF.Tables(0).Rows(indexCmbNome).Item(12), Byte())
         End If
 
-        Dim stream As New MemoryStream
-        stream = ConvertBytesToMemoryStream(arrFoto)
+        Dim stream As MemoryStream = ConvertBytesToMemoryStream(arrFoto)
 
         ' A record without photo bytes stops here with the picture box left empty.
         If stream Is Nothing Then

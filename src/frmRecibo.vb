@@ -533,9 +533,9 @@ Public Class frmRecibo
         arrRecibo(0) = texto
 
 
-        mes = Convert.ToInt32(data.Month)
+        mes = data.Month
         ' arrNomeMes is indexed from zero, so month 1 maps to element 0.
-        strMes = Convert.ToString(arrNomeMes(mes - 1))
+        strMes = arrNomeMes(mes - 1)
         strDia = Format(data.Day, "0#")
         strAno = Format(data.Year, "####")
         arrRecibo(1) = Trim(txtLocal.Text) & ", " & strDia & " de " & strMes & " de " & strAno

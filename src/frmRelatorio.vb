@@ -934,10 +934,10 @@ Public Class frmRelatorio
         ' A failed TryParse leaves the Date at its default value, which equals Nothing, so no date
         ' is added to the place line.
         If diaRecibo <> Nothing Then
-            Dim lMes As Integer = Convert.ToInt32(diaRecibo.Month)
+            Dim lMes As Integer = diaRecibo.Month
 
             ' arrNomeMes is indexed from 0, so month 1 reads element 0.
-            Dim nomeMes As String = Convert.ToString(arrNomeMes(lMes - 1))
+            Dim nomeMes As String = arrNomeMes(lMes - 1)
             ' Example: day 5 gives "05", and the line reads "Local, 05 de <mês> de 2024".
             Dim dia As String = Format(diaRecibo.Day, "0#")
             Dim ano As String = Format(diaRecibo.Year, "####")

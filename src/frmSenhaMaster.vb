@@ -100,7 +100,7 @@ Public Class frmSenhaMaster
 
     Private Sub btnSalvarInicial_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles btnSalvarInicial.KeyPress
         Select Case e.KeyChar
-            Case Chr(13)
+            Case ChrW(Keys.Return)
                 btnSalvarInicial.PerformClick()
         End Select
     End Sub
@@ -108,7 +108,7 @@ Public Class frmSenhaMaster
     Private Sub txtSenha_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSenha.KeyPress
 
         Select Case e.KeyChar
-            Case Chr(13)
+            Case ChrW(Keys.Return)
                 btnSalvarInicial.Focus()
 
         End Select

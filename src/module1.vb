@@ -328,10 +328,8 @@ Module Module1
     Public Function InsereDigito(Digito As Char, strValor As String) As String
         '=============== A string RESULTADO deste FUNCTION não perde sua formatação
         Dim Resultado As String, Tam As Integer
-        Dim StrFormatada As String
 
-        StrFormatada = strValor
-        Resultado = RetiraFormatacao(StrFormatada)
+        Resultado = RetiraFormatacao(strValor)
         Tam = Resultado.Length
         Resultado = Resultado.PadRight(Tam + 1, Digito)
         Return Resultado
@@ -358,8 +356,7 @@ Module Module1
 
     End Function
     Public Sub EnterKey(ByRef intTecla As Short)
-        If intTecla = 13 Then
-            Dim obj As Object = 0
+        If intTecla = Keys.Enter Then
             SendKeys.Send("{TAB}")
         Else
             Exit Sub
@@ -1459,7 +1456,6 @@ Module Module1
     End Sub
 
     Public Function Obter_UltimoNumeroRecibo() As Integer
-        Dim intRS As Integer
         Dim strSQL As String = "SELECT NumRecibo FROM Recibo WHERE IdRecibo = (SELECT MAX(IdRecibo) FROM recibo)"
         Dim objCommand As New FbCommand(strSQL, conexaoFB)
 
@@ -1470,8 +1466,7 @@ Module Module1
             If objNumRecibo Is DBNull.Value Then
                 Return 0
             Else
-                intRS = Convert.ToInt32(objNumRecibo)
-                Return intRS
+                Return Convert.ToInt32(objNumRecibo)
             End If
         Catch Ex As Exception
             MsgBox("ERRO ao acessar o banco de dados -ObterUltimoNumRecibo-" & vbCrLf & "O sistema retornou: " & Ex.Message, MsgBoxStyle.Information, "ERRO...")
