@@ -35,7 +35,7 @@ Public Class frmAniversario
         bResult = Preencher_dgvAnivMes_NowNext(Now.Month)
         ' Next month wraps after December: 12 Mod 12 + 1 = 1, while 5 Mod 12 + 1 = 6. The order of
         ' these two calls fixes the order of the month blocks, because they share the row cursor
-        ' R.
+        ' linhaGridMes.
         bResult = Preencher_dgvAnivMes_NowNext((Now.Month Mod 12) + 1)
 
     End Sub
@@ -236,32 +236,32 @@ Public Class frmAniversario
 
     End Function
     ''' <summary>
-    ''' R is a form-level row cursor shared by both calls from Load, so the second month continues
+    ''' linhaGridMes is a form-level row cursor shared by both calls from Load, so the second month continues
     ''' below the first. It is not advanced for the month header, so each month's first client is
     ''' written onto the header's row, beside the month name in column 0. Each Rows.Add leaves one
     ''' spare row after the last client, and the next call's header reuses that row.
     ''' </summary>
-    Dim R As Integer = 0
+    Dim linhaGridMes As Integer = 0
     Public Function Preencher_dgvAnivMes_NowNext(ByVal mesX As Integer) As Boolean
 
         If dSetAniversario.Tables.Count <= 0 Then Return False
         If dSetAniversario.Tables(0).Rows.Count <= 0 Then Return False
 
         dgvAnivMes.Rows.Add()
-        dgvAnivMes.Rows(R).Cells(4).ReadOnly = True
-        dgvAnivMes.Rows(R).Cells(4).Value = False
+        dgvAnivMes.Rows(linhaGridMes).Cells(4).ReadOnly = True
+        dgvAnivMes.Rows(linhaGridMes).Cells(4).Value = False
 
         With dgvAnivMes.DefaultCellStyle
             .Font = New Font("", 15, FontStyle.Bold)
             .ForeColor = Color.DarkRed
         End With
 
-        dgvAnivMes.Rows(R).Cells(0).Style.Font = New Font("", 13, FontStyle.Bold)
-        dgvAnivMes.Rows(R).Cells(0).Style.ForeColor = Color.DarkRed
+        dgvAnivMes.Rows(linhaGridMes).Cells(0).Style.Font = New Font("", 13, FontStyle.Bold)
+        dgvAnivMes.Rows(linhaGridMes).Cells(0).Style.ForeColor = Color.DarkRed
 
         ' arrNomeMes is indexed from zero, so mesX must be 1 to 12. For example, mesX = 1 reads
         ' arrNomeMes(0).
-        dgvAnivMes.Rows(R).Cells(0).Value = (arrNomeMes(mesX - 1) & "/" & If(mesX < DateAndTime.Now.Month, DateAndTime.Now.Year + 1, DateAndTime.Now.Year))
+        dgvAnivMes.Rows(linhaGridMes).Cells(0).Value = (arrNomeMes(mesX - 1) & "/" & If(mesX < DateAndTime.Now.Month, DateAndTime.Now.Year + 1, DateAndTime.Now.Year))
 
         With dgvAnivMes.DefaultCellStyle
             .Font = New Font("", 13, FontStyle.Bold)
@@ -284,25 +284,25 @@ Public Class frmAniversario
 
             If d.Month = mesX Then
                 dgvAnivMes.Rows.Add()
-                dgvAnivMes.Rows(R).Cells(1).Value = dSetAniversario.Tables(0).Rows(k).Item(1).ToString
+                dgvAnivMes.Rows(linhaGridMes).Cells(1).Value = dSetAniversario.Tables(0).Rows(k).Item(1).ToString
 
                 Try
 
                     d1 = Convert.ToDateTime(dSetAniversario.Tables(0).Rows(k).Item(8))
                     ' The day is shown as two digits, for example 5 becomes "05". If the value
                     ' cannot be converted, the cell is left blank.
-                    dgvAnivMes.Rows(R).Cells(2).Value = Format(d1, "dd")
+                    dgvAnivMes.Rows(linhaGridMes).Cells(2).Value = Format(d1, "dd")
 
                 Catch ex As Exception
-                    dgvAnivMes.Rows(R).Cells(2).Value = ""
+                    dgvAnivMes.Rows(linhaGridMes).Cells(2).Value = ""
                 End Try
 
 
-                dgvAnivMes.Rows(R).Cells(3).Value = dSetAniversario.Tables(0).Rows(k).Item(6).ToString
+                dgvAnivMes.Rows(linhaGridMes).Cells(3).Value = dSetAniversario.Tables(0).Rows(k).Item(6).ToString
                 ' A row becomes tickable only once it carries a client.
-                dgvAnivMes.Rows(R).Cells(4).ReadOnly = False
-                dgvAnivMes.Rows(R).Cells(5).Value = dSetAniversario.Tables(0).Rows(k).Item(10).ToString
-                R += 1
+                dgvAnivMes.Rows(linhaGridMes).Cells(4).ReadOnly = False
+                dgvAnivMes.Rows(linhaGridMes).Cells(5).Value = dSetAniversario.Tables(0).Rows(k).Item(10).ToString
+                linhaGridMes += 1
             End If
 
         Next

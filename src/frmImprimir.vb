@@ -127,13 +127,12 @@ Public Class frmImprimir
     End Sub
 
     ''' <summary>
-    ''' With FullRowSelect, selecting one cell selects the whole row. Column 2 is used because it is
-    ''' visible.
+    ''' Ticked, every row is selected; unticked, none.
     ''' </summary>
     Private Sub chkTudo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTudo.CheckedChanged
         If chkTudo.Checked Then
             For i As Integer = 0 To dGridImprimir.Rows.Count - 1
-                ' A cell selected under Mono selects no row, even with FullRowSelect: the row itself is selected.
+                ' Under Mono a selected cell selects no row, even with FullRowSelect, so the row is selected.
                 dGridImprimir.Rows(i).Selected = True
             Next
         Else
@@ -183,7 +182,7 @@ Public Class frmImprimir
     ''' Telefone for each record. Any exception ends the fill and keeps the rows added so far.
     ''' </summary>
     Private Sub PreencherSelecionados()
-        Dim simple As Boolean = False
+        Dim flagCampoIncluido As Boolean = False
         Try
             dSetRelatorio.Tables.Add("Selecionados")
             Dim aColumStr As New DataColumn
@@ -214,7 +213,7 @@ Public Class frmImprimir
                         newRow(0) = Trim(dGridImprimir.Rows(i).Cells(1).Value.ToString)
                         newRow(1) = "Endereço"
                         newRow(2) = Trim(dGridImprimir.Rows(i).Cells(2).Value.ToString)
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk3.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
@@ -226,21 +225,21 @@ Public Class frmImprimir
                         cidUF += "-"
                         cidUF += Trim(dGridImprimir.Rows(i).Cells(4).Value.ToString)
                         newRow(2) = cidUF
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk5.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = Trim(dGridImprimir.Rows(i).Cells(1).Value.ToString)
                         newRow(1) = "CEP"
                         newRow(2) = Trim(dGridImprimir.Rows(i).Cells(5).Value.ToString)
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk6.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = Trim(dGridImprimir.Rows(i).Cells(1).Value.ToString)
                         newRow(1) = "Telefone"
                         newRow(2) = Trim(dGridImprimir.Rows(i).Cells(6).Value.ToString)
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk7.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
@@ -255,7 +254,7 @@ Public Class frmImprimir
                             newRow(2) = String.Empty
                         End Try
 
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk8.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
@@ -268,35 +267,35 @@ Public Class frmImprimir
                             newRow(2) = String.Empty
                         End Try
 
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk9.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = Trim(dGridImprimir.Rows(i).Cells(1).Value.ToString)
                         newRow(1) = "Comentário"
                         newRow(2) = Trim(dGridImprimir.Rows(i).Cells(9).Value.ToString)
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk10.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = Trim(dGridImprimir.Rows(i).Cells(1).Value.ToString)
                         newRow(1) = "email"
                         newRow(2) = Trim(dGridImprimir.Rows(i).Cells(10).Value.ToString)
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk11.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = Trim(dGridImprimir.Rows(i).Cells(1).Value.ToString)
                         newRow(1) = "CPF/CNPJ"
                         newRow(2) = Trim(dGridImprimir.Rows(i).Cells(11).Value.ToString)
-                        simple = True
+                        flagCampoIncluido = True
                     End If
-                    ' simple is set once and never reset between records, and the checkboxes do
+                    ' flagCampoIncluido is set once and never reset between records, and the checkboxes do
                     ' not change during the loop. So either every record gets field rows, or, when
                     ' no field box is ticked, every record gets one name-only row with empty
                     ' Titulo and Descricao.
-                    If Not simple Then
-                        simple = False
+                    If Not flagCampoIncluido Then
+                        flagCampoIncluido = False
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = Trim(dGridImprimir.Rows(i).Cells(1).Value.ToString)
                         newRow(1) = String.Empty
@@ -310,7 +309,7 @@ Public Class frmImprimir
     End Sub
 
     Private Sub PreencherSelecionados_OLD2()
-        Dim simple As Boolean = False
+        Dim flagCampoIncluido As Boolean = False
         Try
             dSetRelatorio.Tables.Add("Selecionados")
             Dim aColumStr As New DataColumn
@@ -331,7 +330,7 @@ Public Class frmImprimir
                         newRow(0) = dGridImprimir.Rows(i).Cells(1).Value
                         newRow(1) = "Endereço"
                         newRow(2) = dGridImprimir.Rows(i).Cells(2).Value
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk3.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
@@ -341,21 +340,21 @@ Public Class frmImprimir
                         cidUF += "-"
                         cidUF += dGridImprimir.Rows(i).Cells(4).Value.ToString
                         newRow(2) = cidUF
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk5.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = dGridImprimir.Rows(i).Cells(1).Value
                         newRow(1) = "CEP"
                         newRow(2) = dGridImprimir.Rows(i).Cells(5).Value
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk6.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = dGridImprimir.Rows(i).Cells(1).Value
                         newRow(1) = "Telefone"
                         newRow(2) = dGridImprimir.Rows(i).Cells(6).Value
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk7.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
@@ -368,7 +367,7 @@ Public Class frmImprimir
                             newRow(2) = String.Empty
                         End Try
 
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk8.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
@@ -381,31 +380,31 @@ Public Class frmImprimir
                             newRow(2) = String.Empty
                         End Try
 
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk9.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = dGridImprimir.Rows(i).Cells(1).Value
                         newRow(1) = "Comentário"
                         newRow(2) = dGridImprimir.Rows(i).Cells(9).Value
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk10.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = dGridImprimir.Rows(i).Cells(1).Value
                         newRow(1) = "email"
                         newRow(2) = dGridImprimir.Rows(i).Cells(10).Value
-                        simple = True
+                        flagCampoIncluido = True
                     End If
                     If chk11.Checked Then
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = dGridImprimir.Rows(i).Cells(1).Value
                         newRow(1) = "CPF/CNPJ"
                         newRow(2) = dGridImprimir.Rows(i).Cells(11).Value
-                        simple = True
+                        flagCampoIncluido = True
                     End If
-                    If Not simple Then
-                        simple = False
+                    If Not flagCampoIncluido Then
+                        flagCampoIncluido = False
                         newRow = dSetRelatorio.Tables(0).Rows.Add
                         newRow(0) = dGridImprimir.Rows(i).Cells(1).Value
                         newRow(1) = String.Empty

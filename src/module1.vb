@@ -415,7 +415,7 @@ Module Module1
 
         With mskTexto
             .TextMaskFormat = MaskFormat.IncludePromptAndLiterals
-            ' Mono's MaskedTextBox.ValidateText throws NotImplementedException: the same check, plainly.
+            ' MaskCompleted and IsDate, not ValidateText, which throws NotImplementedException under Mono.
             If .MaskCompleted = False OrElse IsDate(.Text) = False Then
                 MsgBox("Data não está no formato válido.", MsgBoxStyle.Critical, "Corrigir data...")
                 Return False
