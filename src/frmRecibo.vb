@@ -551,7 +551,7 @@ Public Class frmRecibo
         Dim DefaultFont As New Font("Arial", 7)
         Dim HeadingFont As New Font("Arial", 7, FontStyle.Bold)
         '
-        Dim ptPage, szPrintableArea, ixTopPage, iyLeftPage As Integer
+        Dim ptPage, szPrintableArea, szPrintableHeight, iyTopMargin As Integer
         Dim firstLineHeight, defaultLineHeight, heightTitle, indexDados As Integer
         Dim charsFit, linesFilled As Integer
         ' objetos graphicsPath a serem preenchidos...(retangulos...)
@@ -581,8 +581,8 @@ Public Class frmRecibo
         PrintDocumentRecibo.DefaultPageSettings.Margins = padding
         With PrintDocumentRecibo.DefaultPageSettings
             szPrintableArea = .PaperSize.Width - .Margins.Left - .Margins.Right
-            ixTopPage = .PaperSize.Height - .Margins.Bottom - .Margins.Top
-            iyLeftPage = .Margins.Top
+            szPrintableHeight = .PaperSize.Height - .Margins.Bottom - .Margins.Top
+            iyTopMargin = .Margins.Top
         End With
         MarginX = (0.01 * szPrintableArea) ' 2mm
         MarginY = (0.035 * szPrintableArea) ' 7mm
